@@ -43,7 +43,7 @@ Partial Public Class Form4
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
 
-    Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call Graphics()
         Call GraphicsRedraw1()
@@ -366,5 +366,105 @@ Partial Public Class Form4
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' Set where the hook is installed. CBTProc releases it on the first activation.
+    ''' </summary>
+    Dim intHookProcHandle As Integer ''//hook handle
+
+    Private Sub Button402_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button402.Click
+        Me.Close()
+    End Sub
+
+    '   =========================================
+    '      断面図のスケール計算
+    '   =========================================
+    Private Sub Graphics()
+        ' 250 px spans the deeper of the layers and the lowered level below the ground line.
+        YMAX = C(1) + C(4)
+        T1 = 0
+        For I = 0 To 9
+            T1 = T1 + DT(I, 0)
+        Next I
+        If T1 > YMAX Then YMAX = T1
+        If YMAX <= 0 Then YMAX = 1
+        YSSCALE = 250 / YMAX
+    End Sub
+
+    '   =========================================
+    '      断面図（地層・初期水位・低下水位）
+    '   =========================================
+    Private Sub GraphicsRedraw1()
+        Dim objBmpImg As New Bitmap(PictureBox401.Width, PictureBox401.Height)
+        Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(objBmpImg)
+        Dim myBrush As New SolidBrush(Color.Black)
+        Dim MyPen As New Pen(Color.Blue)
+        MyPen.DashStyle = Drawing2D.DashStyle.DashDot
+        g.Clear(Color.White)
+
+        g.DrawLine(Pens.Black, 10, 20, 320, 20)
+        g.DrawString("GL", Me.Font, myBrush, 290, 4)
+        '地層境界
+        Y1 = 20
+        For I = 0 To 9
+            If DT(I, 0) <= 0 Then Exit For
+            Y1 = Y1 + DT(I, 0) * YSSCALE
+            g.DrawLine(Pens.Gray, 10, Y1, 320, Y1)
+            g.DrawString("第" & I + 1 & "層", Me.Font, myBrush, 12, Y1 - 14)
+        Next I
+        '初期水位
+        Y2 = 20 + C(1) * YSSCALE
+        g.DrawLine(MyPen, 10, Y2, 320, Y2)
+        g.DrawString("初期水位", Me.Font, Brushes.Blue, 200, Y2 - 14)
+        '計画水位
+        Y3 = 20 + (C(1) + C(4)) * YSSCALE
+        g.DrawLine(Pens.Red, 10, Y3, 320, Y3)
+        g.DrawString("計画水位", Me.Font, Brushes.Red, 200, Y3 + 2)
+        g.Dispose()
+        PictureBox401.Image = objBmpImg
+    End Sub
+
+    Private Sub PictureBoxCls()
+        PictureBox401.Refresh()
+    End Sub
+
+    Private Sub TextBoxCls()
+        For Each ctrl As Control In New Control() {TextBox401, TextBox402, TextBox404, TextBox405, TextBox406, _
+            TextBox407, TextBox408, TextBox409, TextBox410, TextBox21, TextBox22, TextBox23, TextBox24, TextBox25, _
+            TextBox26, TextBox27}
+            ctrl.Text = ""
+        Next
+        Call TextBoxCls1()
+    End Sub
+
+    ''' <summary>
+    ''' Clears the layer entries, so that rejected averages are entered again.
+    ''' </summary>
+    Private Sub TextBoxCls1()
+        For Each ctrl As Control In New Control() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, _
+            TextBox7, TextBox8, TextBox9, TextBox10, TextBox11, TextBox12, TextBox13, TextBox14, TextBox15, _
+            TextBox16, TextBox17, TextBox18, TextBox19, TextBox20}
+            ctrl.Text = ""
+        Next
+    End Sub
+
+    Private Function CBTProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As Integer) As Integer
+        On Error Resume Next
+        ' nCode 5 is HCBT_ACTIVATE: the question box is moved, then the hook is released.
+        If nCode = 5 Then
+            SetWindowPos(wParam, IntPtr.Zero, 950, 550, 0, 0, 21)
+            UnhookWindowsHookEx(intHookProcHandle)
+        End If
+        CBTProc = 0
+    End Function
+
+    Public Delegate Function tagCBTProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As Integer) As Integer
+    Public Declare Function SetWindowPos Lib "user32.dll" _
+    (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal X As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal uFlags As _
+    Integer) As Integer
+    Public Declare Function UnhookWindowsHookEx Lib "user32.dll" (ByVal hhk As Integer) As Integer
+    Public Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
+    Public Declare Function GetCurrentThreadId Lib "kernel32.dll" () As Integer
+    Public Declare Function SetWindowsHookEx Lib "user32.dll" Alias "SetWindowsHookExA" (ByVal idHook As Integer, ByVal lpfn As tagCBTProc, ByVal hmod As IntPtr, ByVal dwThreadId As Integer) As Integer
 
 End Class

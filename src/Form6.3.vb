@@ -237,7 +237,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox607_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox607_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox607.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -273,7 +273,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox610_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox610_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox610.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -309,7 +309,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox613_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox613_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox613.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -323,7 +323,7 @@ Partial Public Class Form6
     ''' <summary>
     ''' Enter order: 614, 615, 616, then DataGrid4.
     ''' </summary>
-    Private Sub TextBox614_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox614_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox614.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -334,7 +334,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox615_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox615_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox615.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -345,7 +345,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox616_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox616_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox616.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -359,7 +359,7 @@ Partial Public Class Form6
     ''' <summary>
     ''' Enter order: 617, 618, 619, then DataGrid5.
     ''' </summary>
-    Private Sub TextBox617_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox617_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox617.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -370,7 +370,7 @@ Partial Public Class Form6
         End If
     End Sub
 
-    Private Sub TextBox618_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox618_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox618.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
         And CStr(e.KeyChar) <> "." Then
             e.Handled = True
@@ -490,6 +490,11 @@ Partial Public Class Form6
     Integer) As Integer
 
     Public Declare Function UnhookWindowsHookEx Lib "user32.dll" (ByVal hhk As Integer) As Integer
+    Public Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
+    Public Declare Function GetCurrentThreadId Lib "kernel32.dll" () As Integer
+    Public Declare Function SetWindowsHookEx Lib "user32.dll" Alias "SetWindowsHookExA" (ByVal idHook As Integer, ByVal lpfn As tagCBTProc, ByVal hmod As IntPtr, ByVal dwThreadId As Integer) As Integer
+    Const GWL_HINSTANCE As Integer = -6
+    Const WH_CBT As Integer = 5
 
     Private Shared _instance As Form6
     ''' <summary>
@@ -505,7 +510,7 @@ Partial Public Class Form6
         End Get
 
     End Property
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
         ' Text that matches no case leaves GSCALE unchanged.
         Select Case ComboBox6.Text
             Case "自動"
@@ -545,7 +550,7 @@ Partial Public Class Form6
         containerPanel.AutoScroll = True
     End Sub
 
-    Private Sub ComboBox6_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.Enter
         ' Opens the list as soon as the box gets focus.
         ComboBox6.DroppedDown = True
     End Sub

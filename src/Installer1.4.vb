@@ -9,6 +9,9 @@ Partial Public Class Installer1
     Private CheckError As Boolean
 
     Private SecondMake As Boolean
+    Private SecondMakeR As Boolean
+    Private Todaysdate01 As String
+    Private Todaysdate02 As String
 
     Private ErrorNo00101 As Boolean
     Private ErrorNo00102 As Boolean

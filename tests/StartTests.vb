@@ -1,0 +1,58 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Start-up and the File menu's New and Open.</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartWithoutLicenceShowsErrorAndCloses()
+        Dim main As New Form1
+        Ui.Run(Sub()
+                   Try
+                       main.Show()
+                   Catch ex As NullReferenceException When main.IsDisposed
+                       ' Mono fails to show a form that closed itself in Load; the program's
+                       ' ApplicationEvents ends quietly on the same fault.
+                   End Try
+               End Sub, MsgBoxResult.Ok)
+        Assert.Contains("Error 001.01", Ui.Seen(0))
+        Assert.True(main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub NewWritesProjectAndWorkingCopy()
+        If File.Exists(Application.StartupPath & "/WELLPDAT.WPR") Then File.Delete(Application.StartupPath & "/WELLPDAT.WPR")
+        Dim project = Work.NewProject()
+        Assert.True(File.Exists(project))
+        Assert.True(File.Exists(Application.StartupPath & "/WELLPDAT.WPR"))
+        Assert.Equal("Galrivio", Work.RecText(1))
+        Assert.Equal(999999, Module1.NEWF)
+        Assert.Equal(999, Module1.NEW2)
+    End Sub
+
+    <Fact>
+    Public Sub OpenReadsProjectIntoGlobalsAndWorkingCopy()
+        Work.NewProject()
+        Dim project = Path.Combine(Path.GetTempPath(), "qopen" & Guid.NewGuid().ToString("N") & ".WPR")
+        Dim unit = FreeFile()
+        FileOpen(unit, project, OpenMode.Random)
+        FilePut(unit, "現場A", 1)
+        FilePut(unit, "ポンプ", 2)
+        FilePut(unit, 3.0#, 3)
+        FilePut(unit, 2.5#, 39)
+        FilePut(unit, 2, 70)
+        FilePut(unit, 7.25#, 384)
+        FilePut(unit, 0.0#, 1099)
+        FileClose(unit)
+        Dim main As New Form1
+        Ui.Run(Sub() main.MenuItem4.PerformClick(), project)
+        Assert.Equal("現場A", Module1.TITLE)
+        Assert.Equal(3.0#, Module1.D(0))
+        Assert.Equal(2.5#, Module1.C(1))
+        Assert.Equal(2, Module1.MODEL)
+        Assert.Equal(7.25#, Module1.T(0))
+        Assert.Equal(9999, Module1.NEW2)
+        Assert.Equal("現場A", Work.RecText(1))
+        Assert.Equal(7.25#, Work.Rec(384))
+    End Sub
+
+End Class
