@@ -90,22 +90,22 @@ Partial Class Form2
         '
         Me.RadioButton201.Location = New System.Drawing.Point(10, 26)
         Me.RadioButton201.Name = "RadioButton201"
-        Me.RadioButton201.Size = New System.Drawing.Size(86, 24)
+        Me.RadioButton201.Size = New System.Drawing.Size(70, 24)
         Me.RadioButton201.Text = "定常"
         Me.RadioButton201.Checked = True
         '
         'RadioButton202
         '
-        Me.RadioButton202.Location = New System.Drawing.Point(98, 26)
+        Me.RadioButton202.Location = New System.Drawing.Point(80, 26)
         Me.RadioButton202.Name = "RadioButton202"
-        Me.RadioButton202.Size = New System.Drawing.Size(86, 24)
+        Me.RadioButton202.Size = New System.Drawing.Size(90, 24)
         Me.RadioButton202.Text = "非定常"
         '
         'RadioButton203
         '
-        Me.RadioButton203.Location = New System.Drawing.Point(186, 26)
+        Me.RadioButton203.Location = New System.Drawing.Point(170, 26)
         Me.RadioButton203.Name = "RadioButton203"
-        Me.RadioButton203.Size = New System.Drawing.Size(86, 24)
+        Me.RadioButton203.Size = New System.Drawing.Size(106, 24)
         Me.RadioButton203.Text = "定常・非定常"
         '
         'GroupBox202
@@ -226,7 +226,7 @@ Partial Class Form2
         Me.RadioButton213.Location = New System.Drawing.Point(142, 26)
         Me.RadioButton213.Name = "RadioButton213"
         Me.RadioButton213.Size = New System.Drawing.Size(130, 24)
-        Me.RadioButton213.Text = "井底から排水しない"
+        Me.RadioButton213.Text = "排水しない"
         '
         'GroupBox207
         '

@@ -136,21 +136,21 @@ Partial Class Form3
         '
         Me.DataGrid301.Location = New System.Drawing.Point(16, 190)
         Me.DataGrid301.Name = "DataGrid301"
-        Me.DataGrid301.Size = New System.Drawing.Size(408, 390)
+        Me.DataGrid301.Size = New System.Drawing.Size(408, 322)
         Me.DataGrid301.DataMember = "Table301"
         Me.DataGrid301.DataSource = Me.DataSet301
         Me.DataGrid301.HeaderForeColor = System.Drawing.SystemColors.ControlText
         '
         'Button301
         '
-        Me.Button301.Location = New System.Drawing.Point(144, 596)
+        Me.Button301.Location = New System.Drawing.Point(144, 526)
         Me.Button301.Name = "Button301"
         Me.Button301.Size = New System.Drawing.Size(130, 32)
         Me.Button301.Text = "ＯＫ"
         '
         'Button302
         '
-        Me.Button302.Location = New System.Drawing.Point(294, 596)
+        Me.Button302.Location = New System.Drawing.Point(294, 526)
         Me.Button302.Name = "Button302"
         Me.Button302.Size = New System.Drawing.Size(130, 32)
         Me.Button302.Text = "キャンセル"
@@ -158,7 +158,7 @@ Partial Class Form3
         'Form3
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(7, 13)
-        Me.ClientSize = New System.Drawing.Size(440, 640)
+        Me.ClientSize = New System.Drawing.Size(440, 570)
         Me.Controls.Add(Me.Button302)
         Me.Controls.Add(Me.Button301)
         Me.Controls.Add(Me.DataGrid301)

@@ -44,6 +44,9 @@ Public Class Form3
             If NEWF <> 999999 And I < D(5) Then
                 Dtablerow("X座標") = X(0, I)
                 Dtablerow("Y座標") = Y(0, I)
+            Else
+                Dtablerow("X座標") = ""
+                Dtablerow("Y座標") = ""
             End If
             DataTable301.Rows.Add(Dtablerow)
         Next I

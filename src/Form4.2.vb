@@ -7,6 +7,8 @@ Partial Public Class Form4
     Private Sub Button401_Click(sender As Object, e As EventArgs) Handles Button401.Click
         Dim HHOOKKPP As IntPtr
         Dim TTHHRREEAADD As Integer
+        ' Msg is shared by every form: a warning answered earlier would stop this save below.
+        Msg = 0
         '保存用データファイルをオープン
         filenum = FreeFile()
         FileOpen(filenum, savefile, OpenMode.Random)

@@ -267,7 +267,7 @@ Partial Class Form6
         Me.Label6605.Location = New System.Drawing.Point(6, 25)
         Me.Label6605.Name = "Label6605"
         Me.Label6605.Size = New System.Drawing.Size(120, 20)
-        Me.Label6605.Text = "水位低下計画量 Ds(m)"
+        Me.Label6605.Text = "低下計画量 Ds(m)"
         '
         'TextBox605
         '
@@ -330,6 +330,8 @@ Partial Class Form6
         Me.DataGrid1.DataMember = "Table1"
         Me.DataGrid1.DataSource = Me.DataSet1
         Me.DataGrid1.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DataGrid1.PreferredColumnWidth = 52
+        Me.DataGrid1.RowHeaderWidth = 14
         '
         'GroupBox2
         '
@@ -353,7 +355,7 @@ Partial Class Form6
         Me.Label6608.Location = New System.Drawing.Point(6, 25)
         Me.Label6608.Name = "Label6608"
         Me.Label6608.Size = New System.Drawing.Size(120, 20)
-        Me.Label6608.Text = "水位低下計画量 Ds(m)"
+        Me.Label6608.Text = "低下計画量 Ds(m)"
         '
         'TextBox608
         '
@@ -416,6 +418,8 @@ Partial Class Form6
         Me.DataGrid2.DataMember = "Table2"
         Me.DataGrid2.DataSource = Me.DataSet2
         Me.DataGrid2.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DataGrid2.PreferredColumnWidth = 52
+        Me.DataGrid2.RowHeaderWidth = 14
         '
         'GroupBox3
         '
@@ -439,7 +443,7 @@ Partial Class Form6
         Me.Label6611.Location = New System.Drawing.Point(6, 25)
         Me.Label6611.Name = "Label6611"
         Me.Label6611.Size = New System.Drawing.Size(120, 20)
-        Me.Label6611.Text = "水位低下計画量 Ds(m)"
+        Me.Label6611.Text = "低下計画量 Ds(m)"
         '
         'TextBox611
         '
@@ -502,6 +506,8 @@ Partial Class Form6
         Me.DataGrid3.DataMember = "Table3"
         Me.DataGrid3.DataSource = Me.DataSet3
         Me.DataGrid3.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DataGrid3.PreferredColumnWidth = 52
+        Me.DataGrid3.RowHeaderWidth = 14
         '
         'GroupBox4
         '
@@ -525,7 +531,7 @@ Partial Class Form6
         Me.Label6614.Location = New System.Drawing.Point(6, 25)
         Me.Label6614.Name = "Label6614"
         Me.Label6614.Size = New System.Drawing.Size(120, 20)
-        Me.Label6614.Text = "水位低下計画量 Ds(m)"
+        Me.Label6614.Text = "低下計画量 Ds(m)"
         '
         'TextBox614
         '
@@ -588,6 +594,8 @@ Partial Class Form6
         Me.DataGrid4.DataMember = "Table4"
         Me.DataGrid4.DataSource = Me.DataSet4
         Me.DataGrid4.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DataGrid4.PreferredColumnWidth = 52
+        Me.DataGrid4.RowHeaderWidth = 14
         '
         'GroupBox5
         '
@@ -611,7 +619,7 @@ Partial Class Form6
         Me.Label6617.Location = New System.Drawing.Point(6, 25)
         Me.Label6617.Name = "Label6617"
         Me.Label6617.Size = New System.Drawing.Size(120, 20)
-        Me.Label6617.Text = "水位低下計画量 Ds(m)"
+        Me.Label6617.Text = "低下計画量 Ds(m)"
         '
         'TextBox617
         '
@@ -674,6 +682,8 @@ Partial Class Form6
         Me.DataGrid5.DataMember = "Table5"
         Me.DataGrid5.DataSource = Me.DataSet5
         Me.DataGrid5.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DataGrid5.PreferredColumnWidth = 52
+        Me.DataGrid5.RowHeaderWidth = 14
         '
         'Label13
         '

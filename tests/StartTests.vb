@@ -20,10 +20,11 @@ Public Class StartTests
 
     <Fact>
     Public Sub NewWritesProjectAndWorkingCopy()
-        If File.Exists(Application.StartupPath & "/WELLPDAT.WPR") Then File.Delete(Application.StartupPath & "/WELLPDAT.WPR")
+        Dim working = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WELLPDAT.WPR")
+        If File.Exists(working) Then File.Delete(working)
         Dim project = Work.NewProject()
         Assert.True(File.Exists(project))
-        Assert.True(File.Exists(Application.StartupPath & "/WELLPDAT.WPR"))
+        Assert.True(File.Exists(working))
         Assert.Equal("Galrivio", Work.RecText(1))
         Assert.Equal(999999, Module1.NEWF)
         Assert.Equal(999, Module1.NEW2)

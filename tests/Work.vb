@@ -3,9 +3,12 @@
 ''' through Form1's own menu, and typed reads of records.
 ''' </summary>
 Public Module Work
-    ''' <summary>Sets APPATH and savefile as Form1_Load does, then runs File, New.</summary>
+    ''' <summary>
+    ''' Sets APPATH and savefile as Form1_Load does, with the tests' folder as the program folder,
+    ''' then runs File, New.
+    ''' </summary>
     Public Function NewProject() As String
-        Module1.APPATH = Application.StartupPath
+        Module1.APPATH = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         Module1.savefile = Module1.APPATH & "\WELLPDAT.WPR"
         Dim project = Path.Combine(Path.GetTempPath(), "qtest" & Guid.NewGuid().ToString("N") & ".WPR")
         Dim main As New Form1

@@ -1,0 +1,43 @@
+''' <summary>影響範囲・ヘッダーパイプ設置位置 (Form6).</summary>
+Public Class Form6Tests
+
+    Private Shared Sub Inputs()
+        Work.NewProject()
+        Steps.Basic()
+        Steps.Groundwater()
+        Steps.Shape()
+    End Sub
+
+    <Fact>
+    Public Sub TwoStagesSaveDepthsLengthsAndCount()
+        Inputs()
+        Dim pipes = Steps.Header(Nothing)
+        Assert.Equal("入力終了ＯＫ", Ui.Seen.Last())
+        Assert.True(pipes.IsDisposed)
+        Assert.Equal(9999, Module1.NEW6)
+        Assert.Equal(2.0#, Work.Rec(66))        ' D(13) stages
+        Assert.Equal(30.0#, Work.Rec(65))       ' D(12) wells in all
+        Assert.Equal(2.0#, Work.Rec(384))
+        Assert.Equal(1.5#, Work.Rec(385))
+        Assert.Equal(20.0#, Work.Rec(400))
+        Assert.Equal(40.0#, Work.Rec(408))      ' closed: four sides
+        Assert.Equal(20.0#, Work.Rec(409))      ' open: two sides
+        Assert.Equal(1.0#, Work.Rec(608))
+        Assert.Equal(2.0#, Work.Rec(609))
+        Assert.Equal(10.0#, Work.Rec(418))      ' stage 1, point 2: X
+    End Sub
+
+    <Fact>
+    Public Sub RulesStopTheSave()
+        Inputs()
+        ' 開放並列型 needs exactly four points.
+        Steps.Header(Sub(pipes) pipes.RadioButton2.Checked = True, MsgBoxResult.Ok)
+        Assert.Contains("開放並列型の場合ヘッダーパイプ設置変化点数は4点", Ui.Seen.Single())
+        Assert.Equal(0.0#, Work.Rec(66))
+        ' The stages must lower the water by S = 3 m at least.
+        Steps.Header(Sub(pipes) pipes.TextBox608.Text = "0.5", MsgBoxResult.Ok)
+        Assert.Contains("全体の計画低下量", Ui.Seen.Single())
+        Assert.Equal(0.0#, Work.Rec(66))
+    End Sub
+
+End Class
