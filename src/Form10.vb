@@ -120,15 +120,13 @@ Public Class Form10
                 TextBox1005.Text = Format(C(27), "###,##0.000")
                 TextBox1006.Text = Format(C(28), "###,##0.000")
             End If
-            ' This overwrites what FORM10HITEIZYOU displayed. With SISUI = 1, TextBox1008 shows
-            ' LWPL here rather than U(28).
+            ' This repeats what FORM10HITEIZYOU displayed.
             If (D(0) = 2 Or D(0) = 3) Then
                 TextBox1007.Text = Format(U(27), "###,##0.000") '1007
+                TextBox1008.Text = Format(U(28), "###,##0.000")
                 If (SISUI = 1) Then
-                    TextBox1008.Text = Format(LWPL, "###,##0.000")
                     TextBox1009.Text = Format(MIKAKER, "0.00000E+00")
                 Else
-                    TextBox1008.Text = Format(U(28), "###,##0.000")
                     TextBox1009.Text = "--------"
                 End If
                 TextBox1010.Text = Format(U(30), "###,##0.000")

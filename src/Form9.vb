@@ -145,10 +145,10 @@ Public Class Form9
                 TextBox905.Text = Format(C(16), "###,##0.000")
                 TextBox906.Text = Format(C(17), "###,##0.000")
                 TextBox907.Text = Format(C(18), "###,##0.000")
-                TextBox908.Text = Format(C(19), "###,##0.000")
+                TextBox908.Text = Format(C(20), "###,##0.000")
                 TextBox909.Text = Format(C(5), "###,##0.000")
                 TextBox910.Text = Format(C(21), "###,##0")
-                TextBox911.Text = Format(D(13), "###,##0")
+                TextBox911.Text = Format(D(12), "###,##0")
 
                 If SISUI = 1 Then
                     TextBox4.Text = Format(MIKAKER, "0.00000E+00")
@@ -170,10 +170,10 @@ Public Class Form9
                 TextBox916.Text = Format(U(18), "###,##0.000")
                 TextBox917.Text = Format(U(19), "###,##0.000")
                 TextBox918.Text = Format(U(20), "###,##0.000")
-                TextBox919.Text = Format(U(21), "###,##0.000")
+                TextBox919.Text = Format(U(22), "###,##0.000")
                 TextBox920.Text = Format(U(3), "###,##0.000")
                 TextBox921.Text = Format(U(23), "###,##0")
-                TextBox922.Text = Format(D(13), "###,##0")
+                TextBox922.Text = Format(D(12), "###,##0")
 
                 If SISUI = 1 Then
                     TextBox6.Text = Format(MIKAKER, "0.00000E+00")
@@ -832,8 +832,8 @@ Public Class Form9
             TextBox920.Text = ""
             TextBox921.Text = ""
             TextBox922.Text = ""
-            TextBox3.Text = ""
-            TextBox4.Text = ""
+            TextBox5.Text = ""
+            TextBox6.Text = ""
 
         End If
         If D(0) = 2 Then
@@ -850,8 +850,8 @@ Public Class Form9
             TextBox909.Text = ""
             TextBox910.Text = ""
             TextBox911.Text = ""
-            TextBox5.Text = ""
-            TextBox6.Text = ""
+            TextBox3.Text = ""
+            TextBox4.Text = ""
 
         End If
 

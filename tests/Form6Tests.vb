@@ -4,8 +4,8 @@ Public Class Form6Tests
     Private Shared Sub Inputs()
         Work.NewProject()
         Steps.Basic()
-        Steps.Groundwater()
         Steps.Shape()
+        Steps.Groundwater()
     End Sub
 
     <Fact>

@@ -17,7 +17,8 @@ Public Module Steps
 
     ''' <summary>
     ''' 地下水状態 through Form4: water at GL-2 m, H = 8 m, S = 3 m, q = 0.02, η = 0.8, f = 1.2,
-    ''' and layers of 3, 5 and 4 m with k = 0.01, 0.02 and 0.03; answers the questions.
+    ''' layers of 3, 5 and 4 m with k = 0.01, 0.02 and 0.03, and a wall 0.5 m thick, 6 m deep with
+    ''' Kw = 0.0005 where Form2 chose one; answers the questions.
     ''' </summary>
     Public Sub Groundwater(ByVal ParamArray replies() As Object)
         Dim state As New Form4
@@ -32,6 +33,9 @@ Public Module Steps
         state.TextBox410.Text = "1.2"
         state.TextBox22.Text = "8"
         state.TextBox21.Text = "0"
+        state.TextBox23.Text = "0.5"
+        state.TextBox24.Text = "6"
+        state.TextBox25.Text = "0.0005"
         state.TextBox1.Text = "3"
         state.TextBox2.Text = "0.01"
         state.TextBox3.Text = "5"
