@@ -545,6 +545,10 @@ Public Class Form9
             J = J + 1
 
         Next I
+        ' Open, Save As and the report read C(12) to C(15) again from records 136 to 139.
+        For I = 12 To 15
+            FilePut(filenum, C(I), I + 124)
+        Next I
 
         FilePut(filenum, GKAN, 76)
         FilePut(filenum, RAMDA1, 77)
@@ -758,6 +762,10 @@ Public Class Form9
 
             FilePut(filenum, U(I), J)
             J = J + 1
+        Next I
+        ' Open, Save As and the report read U(14) to U(18) again from records 268 to 272.
+        For I = 14 To 18
+            FilePut(filenum, U(I), I + 254)
         Next I
 
         ' TEIZYOU also writes records 91 and 92. When D(0) = 3, the unsteady values written here

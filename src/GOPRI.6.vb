@@ -9,6 +9,7 @@ Partial Public Class GOPRI
     ''' the order in Button1_Click.
     ''' </summary>
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Call PrinterOut()
         ' Case 0 and any value outside the listed cases print nothing.
         If PageCount(4) = 1 Then
             Select Case NumericUpDown1.Value
@@ -221,6 +222,7 @@ Partial Public Class GOPRI
     ''' warning and stops before any other page is sent.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Call PrinterOut()
         Try
             BPNON = 1
             PrintDocument1.Print()
@@ -275,6 +277,16 @@ Partial Public Class GOPRI
             BPNON = 14
             PrintDocument12.Print()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's preview leaves its own controller on each document it has shown, and Print would then
+    ''' only redraw the preview, so the documents are pointed back at the printer first.
+    ''' </summary>
+    Private Sub PrinterOut()
+        For Each DOC As Printing.PrintDocument In New Printing.PrintDocument() {PrintDocument1, PrintDocument2, PrintDocument3, PrintDocument4, PrintDocument5, PrintDocument6, PrintDocument7, PrintDocument8, PrintDocument9, PrintDocument10, PrintDocument11, PrintDocument12, PrintDocument13, PrintDocument19}
+            DOC.PrintController = New Printing.StandardPrintController
+        Next
     End Sub
 
     ''' <summary>

@@ -190,12 +190,13 @@ Partial Public Class GOPRI
     '------------
     Private Sub VIEW1(ByVal VI1 As System.Drawing.Graphics)
         Dim BITMAP0 As Bitmap
-        ' The Bitmap constructor throws if GRAPPATH cannot be opened as an image.
-        BITMAP0 = New Bitmap(GRAPPATH)
-        VI1.DrawImage(BITMAP0, PLANX, PLANY)
-        ' Bitmap keeps its source file open until disposed, so disposing here frees GRAPPATH
-        ' between paints.
-        BITMAP0.Dispose()
+        ' The figure is read through a FileStream, which takes GRAPPATH's backslash under Mono as
+        ' on Windows. The Bitmap constructor throws if the file is not an image.
+        Using FIGURE As New System.IO.FileStream(GRAPPATH, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            BITMAP0 = New Bitmap(FIGURE)
+            VI1.DrawImage(BITMAP0, PLANX, PLANY)
+            BITMAP0.Dispose()
+        End Using
     End Sub
 
     '------------

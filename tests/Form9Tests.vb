@@ -22,6 +22,9 @@ Public Class Form9Tests
             again.Show()
             Assert.Equal(shown, New String() {again.TextBox908.Text, again.TextBox911.Text, again.TextBox919.Text, again.TextBox922.Text})
             Assert.Equal("30", If(mode = 201, again.TextBox911.Text, again.TextBox922.Text))
+            ' The second copies that Open, Save As and the report read.
+            Assert.Equal(Work.Rec(If(mode = 201, 118, 248)), Work.Rec(If(mode = 201, 136, 268)))
+            Assert.NotEqual(0.0#, Work.Rec(If(mode = 201, 136, 268)))
             again.Close()
         Next
     End Sub
