@@ -171,6 +171,7 @@ Partial Class Form8
         Me.TextBox803.ReadOnly = True
         Me.TextBox803.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.TextBox803.WordWrap = False
+        Me.TextBox803.Font = New System.Drawing.Font(System.Drawing.FontFamily.GenericMonospace, 9.0!)
         '
         'Button804
         '

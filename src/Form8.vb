@@ -276,22 +276,29 @@ J900:
     End Function
 
     Private Sub Results()
-        Dim TABLE As String = "段    Hi(m)    hi(m)  Qoi(m3/min) Qi(m3/min)    nd(本)     a(m)    Ni(台)    k(m/min)     R(m)" & vbCrLf
+        Dim TABLE As String = " 段" & Cells("Hi(m)", "hi(m)", "Qoi(m3/min)", "Qi(m3/min)", "nd(本)", "a(m)", "Ni(台)", "k(m/min)", "R(m)")
         For I = 0 To D(13) - 1
             If D(0) = 1 Then
-                TABLE = TABLE & Stage(I + 1, K, I, KS(I), WRS(I + 1))
+                TABLE = TABLE & Stage(I, K, WRS(I + 1))
             Else
-                TABLE = TABLE & Stage(I + 1, G, I, KS(I), WRT(I + 1))
+                TABLE = TABLE & Stage(I, G, WRT(I + 1))
             End If
         Next I
         TextBox803.Text = TABLE
     End Sub
 
-    Private Function Stage(ByVal NO As Integer, ByVal V(,) As Double, ByVal N As Integer, ByVal KK As Double, ByVal RR As Double) As String
-        Stage = CStr(NO).PadLeft(2) & Format(V(N, 0), "  ##0.000") & Format(V(N, 1), "  ##0.000") & _
-            Format(V(N, 2), "  ###,##0.000") & Format(V(N, 3), "  ###,##0.000") & Format(V(N, 4), "  ##,##0.000") & _
-            Format(V(N, 5), "  ##0.000") & Format(V(N, 6), "  ##0.000") & Format(KK, "  0.00000E+00") & _
-            Format(RR, "  ###,##0.000") & vbCrLf
+    Private Function Stage(ByVal N As Integer, ByVal V(,) As Double, ByVal RR As Double) As String
+        Stage = CStr(N + 1).PadLeft(3) & Cells(Format(V(N, 0), "##0.000"), Format(V(N, 1), "##0.000"), _
+            Format(V(N, 2), "###,##0.000"), Format(V(N, 3), "###,##0.000"), Format(V(N, 4), "##,##0.000"), _
+            Format(V(N, 5), "##0.000"), Format(V(N, 6), "##0.000"), Format(KS(N), "0.0000E+00"), Format(RR, "###,##0.000"))
+    End Function
+
+    Private Function Cells(ByVal ParamArray VALUES() As String) As String
+        Cells = ""
+        For Each CELL As String In VALUES
+            Cells = Cells & CELL.PadLeft(12)
+        Next
+        Cells = Cells & vbCrLf
     End Function
 
 End Class
