@@ -142,64 +142,66 @@ Partial Public Class Form4
         FileClose(filenum)
 
         '****** パラメーター展開 *********************************
+        ' テンプレートブランクの場合及び入力済みも下記と同じ対応としておく
+        Select Case TEKIYOU   ' ラジオ設定   導入井戸構造 3 ,比抵抗 8 他
+            ' Any TEKIYOU value not listed in these cases leaves TextBox21 and TextBox22 as
+            ' TextBoxCls left them.
+            Case 1, 6     '実験井特殊（自然）[１]        '自然水位低下（導入４以外）[１]
+                TextBox22.Text = Format(C(3), "###,##0.000")  '測定部直径  
+                TextBox21.Visible = False
+                TextBox21.BackColor = Color.DarkGray
+                ' The grey background marks the field as not used for this well type, while
+                ' the field stays on screen.
+                TextBox21.Visible = True
+            Case 2, 7     '実験井特殊（強制）[2]         '強制水位低下
+
+                TextBox22.Text = Format(C(3), "###,##0.000")      '測定部直径
+                ' TextBox21 means a different length for cases 2 and 4, so Label20 is retitled
+                ' to match. Both show NAISUI.
+                Label20.Text = "井戸の透水層への貫入長 　　　　 　　    W (m)"
+                TextBox21.Text = Format(NAISUI, "###,##0.000")
+            Case 3, 5, 8, 9, 10  '２重管（１重管追加）[3]  '２重管（導入２以外）[3]
+
+                TextBox22.Visible = False
+                TextBox22.BackColor = Color.DarkGray
+                TextBox22.Visible = True
+                TextBox21.Visible = False
+                TextBox21.BackColor = Color.DarkGray
+                TextBox21.Visible = True
+            Case 4       '優先井[4]
+                TextBox22.Visible = False
+                TextBox22.BackColor = Color.DarkGray
+                TextBox22.Visible = True   ' 内空断面 水位低下による割増係数 井戸径
+                Label20.Text = "内水位以深の井戸の長さ 　　　 　　　    W (m)"
+
+                TextBox21.Text = Format(NAISUI, "###,##0.000")     '内水位以深の井戸の長さ
+            Case 11, 12   '半裁一重矢板（導入３）[11]  '半裁１重矢板（１重矢板追加）[12]
+                ' For these types, TextBox22 shows the penetration length T(18) from record
+                ' 398, not the diameter C(3).
+                TextBox22.Text = Format(T(18), "###,##0.000")      '井戸の透水層への貫入長 W(m)総貫入長
+                TextBox21.Visible = False
+                TextBox21.BackColor = Color.DarkGray
+                TextBox21.Visible = True
+        End Select
+
+        ' A TOUSUI value outside 1..4 leaves both unit labels as they are.
+        If TOUSUI = 1 Then                                   'TOUSUI 透水係数単位
+            Label408.Text = "透水係数(加重平均値：層別データより)K(m/min)"
+            Label6.Text = "透水係数  K(m/min)"
+        ElseIf TOUSUI = 2 Then
+            Label408.Text = "透水係数(加重平均値：層別データより)K(m/sec)"
+            Label6.Text = "透水係数  K(m/sec)"
+        ElseIf TOUSUI = 3 Then
+            Label408.Text = "透水係数(加重平均値：層別データより)K(cm/min)"
+            Label6.Text = "透水係数  K(cm/min)"
+        ElseIf TOUSUI = 4 Then
+            Label408.Text = "透水係数(加重平均値：層別データより)K(cm/sec)"
+            Label6.Text = "透水係数  K(cm/sec)"
+        End If
+
+        ' A new file (NEWF = 999999) keeps the fields blank; the labels and greyed fields above follow
+        ' the basic data in either case.
         If NEWF <> 999999 Then
-            ' テンプレートブランクの場合及び入力済みも下記と同じ対応としておく
-            Select Case TEKIYOU   ' ラジオ設定   導入井戸構造 3 ,比抵抗 8 他
-                ' Any TEKIYOU value not listed in these cases leaves TextBox21 and TextBox22 as
-                ' TextBoxCls left them.
-                Case 1, 6     '実験井特殊（自然）[１]        '自然水位低下（導入４以外）[１]
-                    TextBox22.Text = Format(C(3), "###,##0.000")  '測定部直径  
-                    TextBox21.Visible = False
-                    TextBox21.BackColor = Color.DarkGray
-                    ' The grey background marks the field as not used for this well type, while
-                    ' the field stays on screen.
-                    TextBox21.Visible = True
-                Case 2, 7     '実験井特殊（強制）[2]         '強制水位低下
-
-                    TextBox22.Text = Format(C(3), "###,##0.000")      '測定部直径
-                    ' TextBox21 means a different length for cases 2 and 4, so Label20 is retitled
-                    ' to match. Both show NAISUI.
-                    Label20.Text = "井戸の透水層への貫入長 　　　　 　　    W (m)"
-                    TextBox21.Text = Format(NAISUI, "###,##0.000")
-                Case 3, 5, 8, 9, 10  '２重管（１重管追加）[3]  '２重管（導入２以外）[3]
-
-                    TextBox22.Visible = False
-                    TextBox22.BackColor = Color.DarkGray
-                    TextBox22.Visible = True
-                    TextBox21.Visible = False
-                    TextBox21.BackColor = Color.DarkGray
-                    TextBox21.Visible = True
-                Case 4       '優先井[4]
-                    TextBox22.Visible = False
-                    TextBox22.BackColor = Color.DarkGray
-                    TextBox22.Visible = True   ' 内空断面 水位低下による割増係数 井戸径
-                    Label20.Text = "内水位以深の井戸の長さ 　　　 　　　    W (m)"
-
-                    TextBox21.Text = Format(NAISUI, "###,##0.000")     '内水位以深の井戸の長さ
-                Case 11, 12   '半裁一重矢板（導入３）[11]  '半裁１重矢板（１重矢板追加）[12]
-                    ' For these types, TextBox22 shows the penetration length T(18) from record
-                    ' 398, not the diameter C(3).
-                    TextBox22.Text = Format(T(18), "###,##0.000")      '井戸の透水層への貫入長 W(m)総貫入長
-                    TextBox21.Visible = False
-                    TextBox21.BackColor = Color.DarkGray
-                    TextBox21.Visible = True
-            End Select
-
-            ' A TOUSUI value outside 1..4 leaves both unit labels as they are.
-            If TOUSUI = 1 Then                                   'TOUSUI 透水係数単位
-                Label408.Text = "透水係数(加重平均値：層別データより)K(m/min)"
-                Label6.Text = "透水係数  K(m/min)"
-            ElseIf TOUSUI = 2 Then
-                Label408.Text = "透水係数(加重平均値：層別データより)K(m/sec)"
-                Label6.Text = "透水係数  K(m/sec)"
-            ElseIf TOUSUI = 3 Then
-                Label408.Text = "透水係数(加重平均値：層別データより)K(cm/min)"
-                Label6.Text = "透水係数  K(cm/min)"
-            ElseIf TOUSUI = 4 Then
-                Label408.Text = "透水係数(加重平均値：層別データより)K(cm/sec)"
-                Label6.Text = "透水係数  K(cm/sec)"
-            End If
-
             ' Either source marking method 2 selects Radio402.
             If C(0) = 2 Or U(39) = 2 Then            ' 地下水調査方法
                 Radio402.Checked = True

@@ -22,6 +22,11 @@ Public Class Form2Tests
         Assert.Equal(2.0#, Work.Rec(650))
         Assert.Equal(60.0#, Work.Rec(651))
         Assert.Equal(0.0#, Work.Rec(1000))
+        ' Form4 opens on the new file with the chosen unit.
+        Dim state As New Form4
+        state.Show()
+        Assert.Equal("透水係数  K(m/sec)", state.Label6.Text)
+        state.Close()
     End Sub
 
     <Fact>
