@@ -1,26 +1,10 @@
 ''' <summary>仮想井戸半径・形状 (Form3).</summary>
 Public Class Form3Tests
 
-    ''' <summary>Enters a 20 m × 10 m rectangle with the given method button and presses OK.</summary>
-    Private Shared Sub Rectangle(ByVal method As Integer)
-        Dim shape As New Form3
-        shape.Show()
-        DirectCast(shape.GroupBox301.Controls("RadioButton" & (300 + method)), RadioButton).Checked = True
-        shape.TextBox301.Text = "5"
-        shape.TextBox303.Text = "4"
-        Dim corners = New Double(,) {{0, 0}, {20, 0}, {20, 10}, {0, 10}}
-        For row = 0 To 3
-            shape.DataGrid301(row, 1) = corners(row, 0)
-            shape.DataGrid301(row, 2) = corners(row, 1)
-        Next
-        shape.Button301.PerformClick()
-        Assert.True(shape.IsDisposed)
-    End Sub
-
     <Fact>
     Public Sub RectangleGivesAreaPerimeterRadiiAndCentre()
         Work.NewProject()
-        Rectangle(2)
+        Steps.Shape()
         Assert.Equal(200.0#, Work.Rec(9), 6)
         Assert.Equal(60.0#, Work.Rec(10), 6)
         Assert.Equal(7.979, Work.Rec(11), 3)
@@ -38,7 +22,7 @@ Public Class Form3Tests
         Work.NewProject()
         Dim expected = New Double() {5.0#, 7.979, 9.549, 9.549}
         For method = 1 To 4
-            Rectangle(method)
+            Steps.Shape(method)
             Assert.Equal(CDbl(method), Work.Rec(4))
             Assert.Equal(expected(method - 1), Work.Rec(13), 3)
         Next

@@ -45,11 +45,14 @@ Public Module Steps
         Ui.Run(Sub() state.Button401.PerformClick(), If(replies.Length = 0, New Object() {MsgBoxResult.Yes}, replies))
     End Sub
 
-    ''' <summary>仮想井戸半径・形状 through Form3: a 20 m × 10 m rectangle, radius by area.</summary>
-    Public Sub Shape()
+    ''' <summary>
+    ''' 仮想井戸半径・形状 through Form3: a 20 m × 10 m rectangle, r = 5 m, L = 30 m, with the method
+    ''' button given (1 入力値 … 4 大きい方; area by default).
+    ''' </summary>
+    Public Sub Shape(Optional ByVal method As Integer = 2)
         Dim outline As New Form3
         outline.Show()
-        outline.RadioButton302.Checked = True
+        DirectCast(outline.GroupBox301.Controls("RadioButton" & (300 + method)), RadioButton).Checked = True
         outline.TextBox301.Text = "5"
         outline.TextBox302.Text = "30"
         outline.TextBox303.Text = "4"
