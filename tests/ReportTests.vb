@@ -31,12 +31,12 @@ Public Class ReportTests
 
     ''' <summary>
     ''' Shows every page in the preview, then prints the whole report: one PDF a page from the
-    ''' queue's cups-pdf, in $HOME/PDF.
+    ''' queue's cups-pdf, in the home folder's PDF.
     ''' </summary>
     Private Shared Function PreviewAndPrint() As Integer
         Dim report As New GOPRI
         Dim pages As Integer
-        Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
         Ui.Run(Sub()
                    report.Show()
