@@ -33,9 +33,11 @@ Partial Public Class Form4
                 NAISUI = TextBox21.Text
             Case 11
                 T(18) = CDbl(TextBox22.Text)
+                C(3) = T(18)
                 NAISUI = 0.0#
             Case 12
                 T(18) = U(1)
+                C(3) = T(18)
                 NAISUI = 0.0#
         End Select
         ' NAISUI is written here before any check, so record 73 changes even when the entries are
@@ -46,8 +48,8 @@ Partial Public Class Form4
         C(5) = TextBox405.Text '揚水能力の半径(㎥/min)
         C(7) = TextBox407.Text '排水ポンプ効率
 
-        ' When D(0) is not 2, the duration is fixed at 14400 and the storage coefficient at 1.0.
-        If D(0) = 2.0# Then
+        ' When D(0) is 1 (steady only), the duration is fixed at 14400 and the storage coefficient at 1.0.
+        If D(0) <> 1.0# Then
             C(6) = TextBox406.Text '揚水の継続時間(min)
             C(9) = TextBox409.Text '貯留係数
         Else

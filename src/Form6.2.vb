@@ -18,8 +18,10 @@ Partial Public Class Form6
                 Exit Sub
             End If
             D(11) = TextBox602.Text
-            ' D(11) also goes to records 49 and 61 here. Record 64 is written again by the loop at
-            ' the end.
+            ' D(11) also goes to records 49 and 61 here, and to C(11) and U(11), which Save As
+            ' writes from memory. Record 64 is written again by the loop at the end.
+            C(11) = D(11)
+            U(11) = D(11)
             FilePut(filenum, D(11), 49)
             FilePut(filenum, D(11), 61)
             FilePut(filenum, D(11), 64)
@@ -69,18 +71,18 @@ Partial Public Class Form6
             FileClose(filenum)
             Exit Sub
         End If
-        D(31) = TextBox607.Text
-        If D(31) < 2 Then
-            Msg2 = MsgBox("第1断目の変化点数は2以上です", 0, "変化点数入力ミス")
-            FileClose(filenum)
-            Exit Sub
-        End If
-        If D(31) > 12 Then
+        If CDbl(TextBox607.Text) > 12 Then
             Msg2 = MsgBox("第1断目の変化点数は12以下です", 0, "変化点数入力ミス")
             FileClose(filenum)
             ' Above 12 change points, the form closes and a new Form6 opens modally, so all
             ' entries are dropped. The file is closed before the jump.
             GoTo J380
+        End If
+        D(31) = TextBox607.Text
+        If D(31) < 2 Then
+            Msg2 = MsgBox("第1断目の変化点数は2以上です", 0, "変化点数入力ミス")
+            FileClose(filenum)
+            Exit Sub
         End If
 
         ' If no button is checked, D(23) keeps its earlier value. The same holds for D(24) to
@@ -115,16 +117,16 @@ Partial Public Class Form6
             FileClose(filenum)
             Exit Sub
         End If
+        If CDbl(TextBox610.Text) > 12 Then
+            Msg2 = MsgBox("第2断目の変化点数は12以下です", 0, "変化点数入力ミス")
+            FileClose(filenum)
+            GoTo J380
+        End If
         D(32) = TextBox610.Text
         If D(32) < 2 Then
             Msg2 = MsgBox("第2断目の変化点数は2以上です", 0, "変化点数入力ミス")
             FileClose(filenum)
             Exit Sub
-        End If
-        If D(32) > 12 Then
-            Msg2 = MsgBox("第2断目の変化点数は12以下です", 0, "変化点数入力ミス")
-            FileClose(filenum)
-            GoTo J380
         End If
 
         If RadioButton603.Checked = True Then
@@ -156,16 +158,16 @@ Partial Public Class Form6
             FileClose(filenum)
             Exit Sub
         End If
+        If CDbl(TextBox613.Text) > 12 Then
+            Msg2 = MsgBox("第3断目の変化点数は12以下です", 0, "変化点数入力ミス")
+            FileClose(filenum)
+            GoTo J380
+        End If
         D(33) = TextBox613.Text
         If D(33) < 2 Then
             Msg2 = MsgBox("第3断目の変化点数は2以上です", 0, "変化点数入力ミス")
             FileClose(filenum)
             Exit Sub
-        End If
-        If D(33) > 12 Then
-            Msg2 = MsgBox("第3断目の変化点数は12以下です", 0, "変化点数入力ミス")
-            FileClose(filenum)
-            GoTo J380
         End If
 
         If RadioButton605.Checked = True Then
@@ -197,16 +199,16 @@ Partial Public Class Form6
             FileClose(filenum)
             Exit Sub
         End If
+        If CDbl(TextBox616.Text) > 12 Then
+            Msg2 = MsgBox("第4断目の変化点数は12以下です", 0, "変化点数入力ミス")
+            FileClose(filenum)
+            GoTo J380
+        End If
         D(34) = TextBox616.Text
         If D(34) < 2 Then
             Msg2 = MsgBox("第4断目の変化点数は2以上です", 0, "変化点数入力ミス")
             FileClose(filenum)
             Exit Sub
-        End If
-        If D(34) > 12 Then
-            Msg2 = MsgBox("第4断目の変化点数は12以下です", 0, "変化点数入力ミス")
-            FileClose(filenum)
-            GoTo J380
         End If
 
         If RadioButton607.Checked = True Then
@@ -238,16 +240,16 @@ Partial Public Class Form6
             FileClose(filenum)
             Exit Sub
         End If
+        If CDbl(TextBox619.Text) > 12 Then
+            Msg2 = MsgBox("第5断目の変化点数は12以下です", 0, "変化点数入力ミス")
+            FileClose(filenum)
+            GoTo J380
+        End If
         D(35) = TextBox619.Text
         If D(35) < 2 Then
             Msg2 = MsgBox("第5断目の変化点数は2以上です", 0, "変化点数入力ミス")
             FileClose(filenum)
             Exit Sub
-        End If
-        If D(35) > 12 Then
-            Msg2 = MsgBox("第5断目の変化点数は12以下です", 0, "変化点数入力ミス")
-            FileClose(filenum)
-            GoTo J380
         End If
 
         If RadioButton609.Checked = True Then

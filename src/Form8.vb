@@ -157,7 +157,7 @@ Public Class Form8
                 K(I, 4) = K(I, 3) / C(5)
                 K(I, 5) = Spacing(I)
                 K(I, 6) = K(I, 3) / (C(7) * D(17))
-                If Not (K(I, 2) > 0 And K(I, 2) < Double.PositiveInfinity) Then GoTo J900
+                If Not (K(I, 2) > 0 And K(I, 2) < Double.PositiveInfinity) Or K(I, 1) <= 0 Then GoTo J900
             Next I
         End If
 
@@ -180,7 +180,7 @@ Public Class Form8
                 If EIKYO <> 0 And D(2) = 1 Then
                     WRT(I + 1) = Sqrt(4 * TI * U(9) * Exp(-TI * 0.001 / (0.0796 * G(I, 2)) - 0.5772) / U(8))
                 End If
-                If Not (G(I, 2) > 0 And G(I, 2) < Double.PositiveInfinity) Then GoTo J900
+                If Not (G(I, 2) > 0 And G(I, 2) < Double.PositiveInfinity) Or G(I, 1) <= 0 Then GoTo J900
             Next I
         End If
 

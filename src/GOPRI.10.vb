@@ -172,7 +172,7 @@ Partial Public Class GOPRI
                 g.DrawString("ｍ", FONTAP, Brushes.Black, (LINEX(3) + LINEX(4)) / 2, J13, stringFormat01)
                 J = J13 + J12
                 ' For 11 and 12 the count of 10 covers the s and t rows, which are drawn only when
-                ' D(0) = 2.
+                ' D(0) <> 1.
                 J1 = 10
             Case 12
                 J13 = J11 + J12 * 4
@@ -210,7 +210,7 @@ Partial Public Class GOPRI
             g.DrawString("cm /sec", FONTAP, Brushes.Black, (LINEX(3) + LINEX(4)) / 2, J, stringFormat01)
         End If
         J = J + J12
-        If D(0) = 2 Then
+        If D(0) <> 1 Then
             g.DrawString("貯留係数", FONTAP, Brushes.Black, LINEX(1) + 8, J)
             g.DrawString("ｓ", FONTAP, Brushes.Black, (LINEX(2) + LINEX(3)) / 2, J, stringFormat01)
             J = J + J12
@@ -224,8 +224,8 @@ Partial Public Class GOPRI
         ' The values column restarts at the first data row. Its rows must follow exactly the same
         ' order and count as the labels drawn above, or values land beside the wrong item.
         J = J11 + J12
-        ' D(0) picks which set of PR entries holds GL, H and S. D(0) = 2 also adds the s and t
-        ' rows in the second value list, matching the extra labels drawn under D(0) = 2.
+        ' D(0) picks which set of PR entries holds GL, H and S. D(0) <> 1 also adds the s and t
+        ' rows in the second value list, matching the extra labels drawn under D(0) <> 1.
         If D(0) = 1 Then
             g.DrawString(PR(39), FONTAP, Brushes.Black, LINEX(5) - 8, J, stringFormat02)
             g.DrawString(PR(40), FONTAP, Brushes.Black, LINEX(5) - 8, J + J12 * 1, stringFormat02)

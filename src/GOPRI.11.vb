@@ -336,7 +336,7 @@ Partial Public Class GOPRI
                     J5 = J5 + 20
                 Next
                 .DrawString(PR(J7), FONTAP, Brushes.Black, 576, J5 - 20, stringFormat02)
-                J3 = (D(30 + I) + 3) * 20
+                J3 = J4 + 32
             Next 'I
             PLANX = 160
             PLANY = 1020 - (40 - (PageCount(1) - PageCount(2))) * 8

@@ -171,17 +171,20 @@ Partial Public Class GOPRI
                 ' The numeric formula repeats the symbolic layout term for term. Widths are
                 ' measured from the actual value strings, so fraction bars and centring follow the
                 ' length of the numbers.
+                ' R and ro are the steady PR(49) and PR(118), or the unsteady PR(61) and PR(248).
+                Dim RPR As String = If(D(0) = 1.0, PR(49), PR(61))
+                Dim ROPR As String = If(D(0) = 1.0, PR(118), PR(248))
                 LINE13 = .MeasureString(" " + PR(46) + " - " + PR(664), FONTAP).Width
-                LINE14 = .MeasureString("Ｒ' ＝ " + PR(49) + " × ( ", FONTAP).Width
-                LINE15 = .MeasureString("Ｒ' ＝ " + PR(49) + " × ( " + PR(118) + " ＋ " + PR(665) + " )", FONTAP).Width
-                LINE16 = .MeasureString("( " + PR(118) + " ＋ " + PR(665) + " )", FONTAP).Width
+                LINE14 = .MeasureString("Ｒ' ＝ " + RPR + " × ( ", FONTAP).Width
+                LINE15 = .MeasureString("Ｒ' ＝ " + RPR + " × ( " + ROPR + " ＋ " + PR(665) + " )", FONTAP).Width
+                LINE16 = .MeasureString("( " + ROPR + " ＋ " + PR(665) + " )", FONTAP).Width
                 .DrawString(" " + PR(46) + " - " + PR(664), FONTAP, System.Drawing.Brushes.Black, X5 + LINE15 + LINE13 / 2.0 + 6, Y5, stringFormat01)
                 .DrawString(" " + PR(664), FONTAP, System.Drawing.Brushes.Black, X5 + LINE15 + LINE13 / 2.0 + 6, Y5 + 20, stringFormat01)
                 .DrawLine(Pens.Black, X5 + LINE15 + 6, Y5 + 18, X5 + LINE15 + LINE13 + 8, Y5 + 18)
                 Y5 = Y5 + 20
-                .DrawString(PR(118) + " ＋ " + PR(665), FONTAP, System.Drawing.Brushes.Black, X5 + LINE14 + LINE16 / 2.0 + 2, Y5, stringFormat01)
-                .DrawString("Ｒ' ＝ " + PR(49) + " × ( ", FONTAP, System.Drawing.Brushes.Black, X5, Y5 + 10)
-                .DrawString(PR(118), FONTAP, System.Drawing.Brushes.Black, X5 + LINE14 + LINE16 / 2.0 + 2, Y5 + 20, stringFormat01)
+                .DrawString(ROPR + " ＋ " + PR(665), FONTAP, System.Drawing.Brushes.Black, X5 + LINE14 + LINE16 / 2.0 + 2, Y5, stringFormat01)
+                .DrawString("Ｒ' ＝ " + RPR + " × ( ", FONTAP, System.Drawing.Brushes.Black, X5, Y5 + 10)
+                .DrawString(ROPR, FONTAP, System.Drawing.Brushes.Black, X5 + LINE14 + LINE16 / 2.0 + 2, Y5 + 20, stringFormat01)
                 .DrawString(" )", FONTAP, System.Drawing.Brushes.Black, X5 + LINE15 + 2, Y5 + 10)
                 .DrawString("    ＝ " + PR(92) + " ｍ ", FONTAP, System.Drawing.Brushes.Black, X5, Y5 + 44)
                 .DrawLine(Pens.Black, X5 + LINE14 + 2, Y5 + 18, X5 + LINE15 + 2, Y5 + 18)

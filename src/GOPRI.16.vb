@@ -896,11 +896,10 @@ Partial Public Class GOPRI
                 If SISUI = 1 Then
                     I = 1
                     .DrawString(I, FONTAP, Brushes.Black, P8, J5, stringFormat02)
-                    ' In this branch the wall row reads the fixed slots PR(400) and PR(288)
-                    ' instead of the J6 sequence. It leaves J6 where it was, so the loop below
-                    ' still starts at PR(881).
-                    .DrawString(PR(400), FONTAP, Brushes.Black, P9, J5, stringFormat02)
-                    .DrawString(PR(288), FONTAP, Brushes.Black, P10, J5, stringFormat02)
+                    ' As in the steady branch, the wall row reuses PR(J6) as its distance and does
+                    ' not advance J6; its drawdown is the calculated unsteady value U(28), PR(262).
+                    .DrawString(PR(J6), FONTAP, Brushes.Black, P9, J5, stringFormat02)
+                    .DrawString(PR(262), FONTAP, Brushes.Black, P10, J5, stringFormat02)
                     .DrawString("止水壁", FONTAP, Brushes.Black, P1 - 76, J5)
                     J5 = J5 + 16
                     For I = 1 To 19

@@ -484,7 +484,7 @@ Partial Public Class GOPRI
         DWPXMIN = 0
         DWPYMIN = 0
         For I = 1 To D(13)
-            For I1 = 0 To D(31 + I) - 1
+            For I1 = 0 To D(30 + I) - 1
                 DWPXMIN = Math.Min(DWPXMIN, X(I, I1))
                 DWPYMIN = Math.Min(DWPYMIN, Y(I, I1))
             Next

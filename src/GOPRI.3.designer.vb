@@ -697,6 +697,10 @@ Partial Public Class GOPRI
         Me.TextBox0001.Text = "プレビューページ"
         Me.TextBox0001.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
         'FontDialog1
         '
         Me.FontDialog1.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))

@@ -1,9 +1,9 @@
 ''' <summary>影響範囲・ヘッダーパイプ設置位置 (Form6).</summary>
 Public Class Form6Tests
 
-    Private Shared Sub Inputs()
+    Private Shared Sub Inputs(ByVal ParamArray basicButtons() As Integer)
         Work.NewProject()
-        Steps.Basic()
+        Steps.Basic(basicButtons)
         Steps.Shape()
         Steps.Groundwater()
     End Sub
@@ -38,6 +38,35 @@ Public Class Form6Tests
         Steps.Header(Sub(pipes) pipes.TextBox608.Text = "0.5", MsgBoxResult.Ok)
         Assert.Contains("全体の計画低下量", Ui.Seen.Single())
         Assert.Equal(0.0#, Work.Rec(66))
+    End Sub
+
+    <Fact>
+    Public Sub TooManyPointsWarnOverADrawnPlan()
+        Inputs()
+        Steps.Header(Nothing)
+        Module1.NEWF = 9999                                 ' as reopened: the plan is drawn
+        Dim again As New Form6
+        again.Show()
+        again.TextBox607.Text = "13"
+        ' Past the warning, Form6 opens itself anew as a dialog: close that one.
+        Dim closer As New Timer With {.Interval = 500}
+        AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of Form6)().Where(Function(pipes) pipes.Modal).ToList().ForEach(Sub(pipes) pipes.Close())
+        closer.Start()
+        Ui.Run(Sub() again.Button601.PerformClick(), MsgBoxResult.Ok)
+        closer.Stop()
+        Assert.Contains("変化点数は12以下", Ui.Seen.Single())
+    End Sub
+
+    <Fact>
+    Public Sub TypedRadiusSurvivesSaveAs()
+        Inputs(217)                                         ' 影響半径 入力する
+        Steps.Header(Sub(pipes) pipes.TextBox602.Text = "200")
+        Dim copy = Path.Combine(Path.GetTempPath(), "qsaved" & Guid.NewGuid().ToString("N") & ".WPR")
+        Dim main As New Form1
+        Ui.Run(Sub() main.MenuItem7.PerformClick(), copy)
+        Ui.Run(Sub() main.MenuItem4.PerformClick(), copy)
+        Assert.Equal(200.0#, Work.Rec(49))
+        Assert.Equal(200.0#, Work.Rec(61))
     End Sub
 
 End Class

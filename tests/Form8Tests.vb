@@ -2,12 +2,12 @@
 Public Class Form8Tests
 
     ''' <summary>The input forms, then Form9's 計算処理 as Form8's first button opens it.</summary>
-    Private Shared Function Prepared(ByVal ParamArray basicButtons() As Integer) As Form8
+    Private Shared Function Prepared(ByVal change As Action(Of Form6), ByVal ParamArray basicButtons() As Integer) As Form8
         Work.NewProject()
         Steps.Basic(basicButtons)
         Steps.Shape()
         Steps.Groundwater()
-        Steps.Header(Nothing)
+        Steps.Header(change)
         Dim calc As New Form8
         calc.Show()
         calc.Button801.PerformClick()
@@ -25,7 +25,7 @@ Public Class Form8Tests
 
     <Fact>
     Public Sub SteadyStagesFollowTheFormulas()
-        Dim calc = Prepared()
+        Dim calc = Prepared(Nothing)
         Calculate(calc)
         Dim R = 3000 * 3 * Math.Sqrt(0.023 / 60)
         Dim radius = Math.Sqrt(200 / Math.PI)
@@ -52,7 +52,7 @@ Public Class Form8Tests
 
     <Fact>
     Public Sub UnsteadyStagesUseJacob()
-        Dim calc = Prepared(202)
+        Dim calc = Prepared(Nothing, 202)
         Calculate(calc)
         Dim radius = Math.Sqrt(200 / Math.PI)
         Dim trans = 0.023 * 8
@@ -68,7 +68,7 @@ Public Class Form8Tests
 
     <Fact>
     Public Sub RadiusAndPermeabilityChoices()
-        Dim calc = Prepared()
+        Dim calc = Prepared(Nothing)
         calc.RadioButton802.Checked = True                  ' R per stage
         Calculate(calc)
         Dim k2 = (0.02 * 4 + 0.03 * 4) / 8
@@ -80,6 +80,19 @@ Public Class Form8Tests
         Assert.Equal(0.023, Work.Rec(992), 9)
         Assert.Equal(1.0#, Work.Rec(999))
         Assert.Equal(3000 * 3 * Math.Sqrt(0.023 / 60), Work.Rec(1053), 9)
+    End Sub
+
+    <Fact>
+    Public Sub StageBelowTheAquiferIsNotCalculated()
+        ' H = 8 m: stage 1 lowers it to 3 m, stage 2 by 4 m to hi = -1 m.
+        Dim calc = Prepared(Sub(pipes)
+                                pipes.TextBox605.Text = "5"
+                                pipes.TextBox608.Text = "4"
+                            End Sub)
+        calc.TextBox802.Text = "2.0"
+        Ui.Run(Sub() calc.Button803.PerformClick(), MsgBoxResult.Ok)
+        Assert.Contains("2段目の揚水量が計算できません", Ui.Seen.Single())
+        Assert.Equal(0.0#, Work.Rec(143))
     End Sub
 
     <Fact>

@@ -30,6 +30,20 @@ Public Class Form9Tests
     End Sub
 
     <Fact>
+    Public Sub SteadyAndUnsteadyKeepTypedStorageAndThickness()
+        Inputs(203, 204)                                    ' 定常・非定常, 被圧
+        Dim pumping As New Form9
+        pumping.Show()
+        pumping.Button903.PerformClick()
+        pumping.Close()
+        Dim R = 3000 * 3 * Math.Sqrt(0.023 / 60), radius = Math.Sqrt(200 / Math.PI), trans = 0.023 * 8
+        Dim u = radius ^ 2 * 0.0001 / (4 * trans * 14400)
+        Assert.Equal(0.0001, Work.Rec(58), 9)               ' s as typed
+        Assert.Equal(2 * Math.PI * trans * 3 / Math.Log(R / radius), Work.Rec(120), 9)
+        Assert.Equal(trans * 3 / (0.0796 * Math.Log(2.25 / (4 * u))), Work.Rec(250), 9)
+    End Sub
+
+    <Fact>
     Public Sub Form10ShowsTheUnsteadySDItDrew()
         Inputs(202, 215)
         Dim pumping As New Form9

@@ -41,6 +41,7 @@ Public Class ReportTests
         Ui.Run(Sub()
                    report.Show()
                    Settle()
+                   Assert.Equal(Today, report.DateTimePickerA.Value)
                    pages = If(Module1.PageCount(4) = 1, 13, 14)
                    For page = 1 To pages
                        report.NumericUpDown1.Value = page

@@ -56,4 +56,22 @@ Public Class StartTests
         Assert.Equal(7.25#, Work.Rec(384))
     End Sub
 
+    <Fact>
+    Public Sub FaultInAHandlerIsShownAndTheProgramGoesOn()
+        Dim fault As New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(True, New InvalidOperationException("故障"))
+        Ui.Run(Sub() Call New FaultingApp().Fault(fault), MsgBoxResult.Ok)
+        Assert.Equal("故障", Ui.Seen.Single())
+        Assert.False(fault.ExitApplication)
+    End Sub
+
+End Class
+
+''' <summary>The program's application with its main form open, handed a fault as the runtime does.</summary>
+Friend Class FaultingApp
+    Inherits My.MyApplication
+
+    Public Sub Fault(ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs)
+        MainForm = New Form()
+        OnUnhandledException(e)
+    End Sub
 End Class
