@@ -90,21 +90,15 @@ Partial Public Class GOPRI
                 ' The value is doubled for the 2r label: C(27) = 0.15 prints "2r= 0.300 m".
                 PTEXT(21) = Format(C(27) * 2, "2r= ##0.000 m")
             Else
-                ' With a wall, the table has the R' row as in the steady branch.
-                If SISUI = 1 Then
-                    .DrawString(PR(266), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4), stringFormat02)
-                    .DrawString(PR(92), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 4, stringFormat02)
-                    .DrawString(PR(265), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 8, stringFormat02)
-                    .DrawString(PR(51), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 12, stringFormat02)
-                    .DrawString(PR(261), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 16, stringFormat02)
-                    .DrawString(PR(262), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 20, stringFormat02)
-                Else
-                    .DrawString(PR(266), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4), stringFormat02)
-                    .DrawString(PR(265), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 4, stringFormat02)
-                    .DrawString(PR(51), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 8, stringFormat02)
-                    .DrawString(PR(261), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 12, stringFormat02)
-                    .DrawString(PR(262), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 16, stringFormat02)
-                End If
+                ' With a wall, the R' row follows R, as in the steady branch, and the rows below move
+                ' down by one.
+                Dim WALLROW As Integer = If(SISUI = 1, 32, 0)
+                .DrawString(PR(266), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4), stringFormat02)
+                If SISUI = 1 Then .DrawString(PR(92), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + 8 * 4, stringFormat02)
+                .DrawString(PR(265), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + WALLROW + 8 * 4, stringFormat02)
+                .DrawString(PR(51), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + WALLROW + 8 * 8, stringFormat02)
+                .DrawString(PR(261), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + WALLROW + 8 * 12, stringFormat02)
+                .DrawString(PR(262), FONTAP, System.Drawing.Brushes.Black, LINEX(5) - 8, LINEY(4) + WALLROW + 8 * 16, stringFormat02)
 
                 ' With D(0) other than 1, the same SVIEW and PTEXT slots are fed from U, whose
                 ' indexes differ from those used for C.
