@@ -315,6 +315,8 @@ Partial Public Class GOPRI
             g.DrawString(PR(663), FONTAP, Brushes.Black, LINEX(5) - 8, J13, stringFormat02)
             J1 = J1 + 3
         End If
+        ' With D(0) = 3, Form9 leaves a steady TEKIYOU (1 to 10), whose count has no s and t rows.
+        If D(0) = 3 Then J1 = J1 + 2
         ' J1 + 1 is the number of table rows including the header, so J1 + 2 rules are drawn. For
         ' example, with TEKIYOU 1 and no cutoff wall, J2 = 9 * 32 = 288. With the wall, J1 becomes
         ' 11 and J2 = 12 * 24 = 288, so the table keeps the same height.
