@@ -3,11 +3,7 @@ Public Class Form8Tests
 
     ''' <summary>The input forms, then Form9's 計算処理 as Form8's first button opens it.</summary>
     Private Shared Function Prepared(ByVal change As Action(Of Form6), ByVal ParamArray basicButtons() As Integer) As Form8
-        Work.NewProject()
-        Steps.Basic(basicButtons)
-        Steps.Shape()
-        Steps.Groundwater()
-        Steps.Header(change)
+        Steps.Inputs(change, basicButtons)
         Dim calc As New Form8
         calc.Show()
         calc.Button801.PerformClick()

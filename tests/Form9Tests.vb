@@ -1,18 +1,10 @@
 ''' <summary>揚水量・ウェルポイント総本数の決定 (Form9) and 単一井戸 (Form10).</summary>
 Public Class Form9Tests
 
-    Private Shared Sub Inputs(ByVal ParamArray basicButtons() As Integer)
-        Work.NewProject()
-        Steps.Basic(basicButtons)
-        Steps.Shape()
-        Steps.Groundwater()
-        Steps.Header(Nothing)
-    End Sub
-
     <Fact>
     Public Sub ReopenedForm9ShowsWhatItCalculated()
         For Each mode In New Integer() {201, 202}
-            Inputs(mode)
+            Steps.Inputs(Nothing, mode)
             Dim pumping As New Form9
             pumping.Show()
             pumping.Button903.PerformClick()
@@ -31,7 +23,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub SteadyAndUnsteadyKeepTypedStorageAndThickness()
-        Inputs(203, 204)                                    ' 定常・非定常, 被圧
+        Steps.Inputs(Nothing, 203, 204)                                    ' 定常・非定常, 被圧
         Dim pumping As New Form9
         pumping.Show()
         pumping.Button903.PerformClick()
@@ -45,7 +37,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub Form10ShowsTheUnsteadySDItDrew()
-        Inputs(202, 215)
+        Steps.Inputs(Nothing, 202, 215)
         Dim pumping As New Form9
         pumping.Show()
         pumping.Button903.PerformClick()

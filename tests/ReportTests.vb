@@ -3,11 +3,7 @@ Public Class ReportTests
 
     ''' <summary>Every input form, Form9, the per-stage calculation and Form10, as a user runs them.</summary>
     Private Shared Sub Prepared(ByVal change As Action(Of Form6))
-        Work.NewProject()
-        Steps.Basic()
-        Steps.Shape()
-        Steps.Groundwater()
-        Steps.Header(change)
+        Steps.Inputs(change)
         Dim pumping As New Form9
         pumping.Show()
         pumping.Button903.PerformClick()

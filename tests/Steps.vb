@@ -95,4 +95,13 @@ Public Module Steps
         Return pipes
     End Function
 
+    ''' <summary>A new project through every input form, with Form2's buttons and Form6's change given.</summary>
+    Public Sub Inputs(ByVal change As Action(Of Form6), ByVal ParamArray basicButtons() As Integer)
+        Work.NewProject()
+        Basic(basicButtons)
+        Shape()
+        Groundwater()
+        Header(change)
+    End Sub
+
 End Module
