@@ -1093,8 +1093,7 @@ K1:
 
     ''' <summary>
     ''' Clears R, asks for a file name and writes an empty project there, then writes the same data
-    ''' to the working copy. The working copy is written, and NEWF leaves 999, even when the dialog
-    ''' is cancelled.
+    ''' to the working copy. A cancelled dialog leaves the working copy and NEWF as they were.
     ''' </summary>
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         ' MenuItem2「新規作成(&N)」
@@ -1111,6 +1110,7 @@ K1:
         fileNN.RestoreDirectory = True 'ダイアログを閉じる前に現在のディレクトリを復元
         fileNN.ShowDialog() '保存ダイアログ
         If fileNN.FileName = "" Then
+            Exit Sub
         Else
             filenum = FreeFile() 'デバイスをオープン
             filename = fileNN.FileName
@@ -1176,7 +1176,8 @@ K1:
         ' MenuItem4「開く(&O)」を開く。
         '再計算オープン
         OpenFileDialog1.Filter = "ファイル (*.WPR)|*.WPR"
-        OpenFileDialog1.ShowDialog()
+        ' A cancelled dialog keeps the last file's name in FileName, so it is the result that counts.
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         'OKの場合、選択ファイル名を取得する
         If OpenFileDialog1.FileName = "" Then
         Else
@@ -1186,9 +1187,7 @@ K1:
                 filename = OpenFileDialog1.FileName
 
                 FilenameDir1 = System.IO.Path.GetFileName(filename)
-                ' TrimEnd drops any trailing run of '.', 'W', 'P' and 'R', not just the extension.
-                ' For example, TOWER.WPR gives TOWE.
-                FilenameDir2 = FilenameDir1.TrimEnd(New Char() {".", "W", "P", "R"})
+                FilenameDir2 = System.IO.Path.GetFileNameWithoutExtension(FilenameDir1)
                 FilenameDir = FilenameDir2.TrimEnd(New Char() {" "})
                 Me.Text = "ウェルポイント工法 (" & FilenameDir & ")"
 
@@ -1453,14 +1452,17 @@ K1:
                 DAT1 = DAT1 & CHP & " = " & ErrorToString() & vbNewLine
                 MsgBox(DAT1, MsgBoxStyle.OkOnly, "エラー関数")
                 MsgBox("ファイルのオープンに失敗しました。" & vbNewLine & "データの種類違いかデータ数の不足です。", Buttons:=MsgBoxStyle.Exclamation)
+                ' Nothing is open now: the buttons lock, and Save has no file to write over.
+                NEWF = 999
+                filename = ""
+                Exit Sub
             Finally
                 ' 終了処理
                 FileClose(filenum)
             End Try
 
         End If
-        ' Set whether or not a file was opened, so the buttons are unlocked even after a cancelled
-        ' dialog.
+        ' A file was read: the buttons unlock.
         NEWF = 99999
         NEW1 = 9999
         NEW2 = 9999
@@ -1581,6 +1583,10 @@ K1:
         '== メニュー ==========
         '  上書き保存(&S) MenuItem6
         '=====================
+        If filename = "" Then
+            Msg = MsgBox("保存ファイルの作成・指定が未入力です", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "保存ファイル作成・指定")
+            Exit Sub
+        End If
         Msg = MsgBox("上書き保存しますか" & vbNewLine & filename, MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "上書き保存の確認")
         If Msg = MsgBoxResult.Cancel Then
             Exit Sub
@@ -1654,10 +1660,11 @@ K1:
                 FilePut(filenum, R(I), J)
             Next
 
-            ' This loop also writes R(1100) into record 1100, where New and Open keep FilenameDir.
-            For I = 801 To 1100
+            ' Record 1100 keeps FilenameDir, as New and Open write it.
+            For I = 801 To 1099
                 FilePut(filenum, R(I), I)
             Next
+            FilePut(filenum, FilenameDir, 1100)
 
             'PUBLIC
             FilePut(filenum, TITLE, 1)

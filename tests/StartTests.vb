@@ -57,6 +57,32 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub CancelledNewKeepsTheOpenProject()
+        Work.NewProject()
+        Steps.Basic()
+        Dim main As New Form1
+        Ui.Run(Sub() main.MenuItem2.PerformClick(), New Object() {Nothing})
+        Assert.Equal(9999, Module1.NEW2)
+        Assert.Equal(1.0#, Work.Rec(3))                     ' D(0) as Form2 saved it
+    End Sub
+
+    <Fact>
+    Public Sub FailedOpenLeavesNothingToSave()
+        Work.NewProject()
+        Dim bad = Path.Combine(Path.GetTempPath(), "qbad" & Guid.NewGuid().ToString("N") & ".WPR")
+        Dim junk = Enumerable.Repeat(CByte(&HFF), 300).ToArray()
+        File.WriteAllBytes(bad, junk)
+        Dim main As New Form1
+        Ui.Run(Sub() main.MenuItem4.PerformClick(), bad, MsgBoxResult.Ok, MsgBoxResult.Ok)
+        Assert.Contains("ファイルのオープンに失敗しました", Ui.Seen.Last())
+        Assert.Equal(999, Module1.NEWF)
+        ' Save has no file name now: it says so, and the file that failed stays as it was.
+        Ui.Run(Sub() main.MenuItem6.PerformClick(), MsgBoxResult.Ok)
+        Assert.Equal("保存ファイルの作成・指定が未入力です", Ui.Seen.Single())
+        Assert.Equal(junk, File.ReadAllBytes(bad))
+    End Sub
+
+    <Fact>
     Public Sub FaultInAHandlerIsShownAndTheProgramGoesOn()
         Dim fault As New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(True, New InvalidOperationException("故障"))
         Ui.Run(Sub() Call New FaultingApp().Fault(fault), MsgBoxResult.Ok)
