@@ -289,9 +289,16 @@ Public Class Form10
                     C(24) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) / (Math.PI * C(8)) * _
                                             Math.Log(C(28) / C(27)))
                 Else
-                    TEIKA = 0.0#
-                    C(24) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) / (Math.PI * C(8)) * _
-                                            Math.Log(C(28) / C(27)))
+                    ' Without a wall the radicand is taken at R, with the same cap.
+                    S3 = C(2) ^ 2 - C(26) / (Math.PI * C(8)) * Math.Log(C(28) / C(27))
+                    If (S3 < 0.0#) Then
+                        TEIKA = 1
+                        C(24) = C(2)
+                    Else
+                        TEIKA = 0.0#
+                        C(24) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) / (Math.PI * C(8)) * _
+                                                Math.Log(C(28) / C(27)))
+                    End If
                     LWPL = C(24)
                 End If
             Case 4
@@ -311,9 +318,12 @@ Public Class Form10
                     C(24) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) / (Math.PI * C(8) * FORU) * _
                                                 Math.Log(C(28) / C(27)))
                 Else
+                    ' Without a wall the radicand is taken at R.
+                    S3 = C(2) ^ 2 - C(26) * Math.Log(C(28) / C(27)) / (Math.PI * C(8) * FORU)
                     If (S3 < 0.0#) Then
                         TEIKA = 1
                         LWPL = C(2)
+                        C(24) = C(2)
                     Else
                         TEIKA = 0.0#
                         C(24) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) / (Math.PI * C(8) * FORU) * _
@@ -824,10 +834,12 @@ Public Class Form10
             Case 4
                 FORU = Math.Sqrt((NAISUI + C(12) / 2) / H0) * ((2 * H0 - NAISUI) / H0) ^ 0.25
                 For I = 0 To 39
-                    Q33 = C(2) ^ 2 - C(26) * Math.Log(C(28) / L(0, I)) / (Math.PI * C(8) * FORU)
                     L(0, I) = C(27) + L11 * I
-                    SX(0, I) = C(2) - Math.Sqrt(C(2) ^ 2 - C(26) * Math.Log(C(28) / L(0, I)) / _
-                                                        (Math.PI * C(8) * FORU))
+                    ' Q33 is the radicand at this point; as in case 3, the drawdown tops out at the
+                    ' full thickness C(2).
+                    Q33 = C(2) ^ 2 - C(26) * Math.Log(C(28) / L(0, I)) / (Math.PI * C(8) * FORU)
+                    If (Q33 < 0.0#) Then Q33 = 0.0#
+                    SX(0, I) = C(2) - Math.Sqrt(Q33)
                     If (SX(0, I) < 0.0#) Then SX(0, I) = 0.0#
                 Next I
             Case 5
@@ -939,6 +951,7 @@ Public Class Form10
         X4 = 240 + L(0, 0) * XSSCALE
         Y4 = Y5 + SX(0, 0) * YSSCALE
         g.DrawBezier(Pens.Black, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
+        sf.Dispose() : MyPen.Dispose() : myBrush.Dispose() : g.Dispose()
     End Sub
 
     ''' <summary>
@@ -1116,7 +1129,7 @@ Public Class Form10
         X4 = 240 + L(1, 0) * XSSCALE
         Y4 = Y5 + SX(1, 0) * YSSCALE
         g.DrawBezier(Pens.Black, X1, Y1, X2, Y2, X3, Y3, X4, Y4)
-
+        sf.Dispose() : MyPen.Dispose() : myBrush.Dispose() : g.Dispose()
     End Sub
     Private Sub GraphicsCALC()
     End Sub

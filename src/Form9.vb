@@ -205,8 +205,9 @@ Public Class Form9
             Do
 
                 DAT1 = InputBox("ウェルポイント設置本数を入力してください", "ウェルポイント設置本数を入力", "", 384, 344)
-
-                C(22) = DAT1
+                ' Cancel, or OK on an empty box, keeps the count; text that is no number counts as 0.
+                If DAT1 = "" Then Exit Do
+                C(22) = Val(DAT1)
 
                 If C(22) < C(21) Then
                     MsgBox("ウェルポイント設置本数は決定値以上を入力", + MsgBoxStyle.OkOnly, "ウェルポイント設置本数の入力ミス")
@@ -493,9 +494,8 @@ Public Class Form9
         ' C(5). C(5) must not be zero.
         C(16) = C(20) / C(5)
 
-        ' Math.Round rounds halves to even, so adding 0.5 does not always round up. For example,
-        ' 3.2 gives Round(3.7) = 4, but a whole 4.0 gives Round(4.5) = 4.
-        C(21) = Math.Round(C(16) + 0.5)
+        ' A part of a well point counts as one more: 3.2 gives 4, and a whole 3.0 stays at 3.
+        C(21) = Math.Ceiling(C(16))
 
 
         ' Both branches reset C(22) to D(12), and only the message differs. An installed count
@@ -579,8 +579,8 @@ Public Class Form9
                 Do
 
                     DAT1 = InputBox("ウェルポイント設置本数を入力してください", "ウェルポイント設置本数を入力", "", 384, 344)
-
-                    U(24) = DAT1
+                    If DAT1 = "" Then Exit Do
+                    U(24) = Val(DAT1)
 
                     If U(24) < U(23) Then
                         MsgBox("ウェルポイント設置本数は決定値以上を入力", + MsgBoxStyle.OkOnly, "ウェルポイント設置本数の入力ミス")
@@ -717,9 +717,8 @@ Public Class Form9
 
         U(18) = U(22) / U(3)
 
-        ' This uses the same rounding as the steady count: 3.2 gives 4, and 4.0 stays at 4 because
-        ' Round(4.5) rounds to even.
-        U(23) = Math.Round(U(18) + 0.5)
+        ' This rounds up as the steady count does: 3.2 gives 4, and 4.0 stays at 4.
+        U(23) = Math.Ceiling(U(18))
 
 
         If U(23) <= D(12) Then

@@ -48,4 +48,40 @@ Public Class Form9Tests
         lowering.Close()
     End Sub
 
+    <Fact>
+    Public Sub InstalledCountTakesCountsOnly()
+        For Each mode In New Integer() {201, 202}
+            Steps.Inputs(Nothing, mode)
+            Dim pumping As New Form9
+            pumping.Show()
+            pumping.Button903.PerformClick()
+            Dim page = If(mode = 201, pumping.TabPage901, pumping.TabPage902)
+            Dim click As Action = Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, New Object() {EventArgs.Empty})
+            ' Text that is no count is refused as a count below the design value is.
+            Ui.Run(click, MsgBoxResult.Yes, "abc", MsgBoxResult.Ok, "400")
+            ' Cancel keeps the count.
+            Ui.Run(click, MsgBoxResult.Yes, Nothing)
+            Assert.Equal("400", If(mode = 201, pumping.TextBox911, pumping.TextBox922).Text)
+            Assert.Equal(400.0#, Work.Rec(If(mode = 201, 128, 258)))
+            pumping.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Form10TakesTheWholeThicknessWhenTheHeadFallsBelowTheBase()
+        Steps.Inputs(Nothing, 209, 213)                     ' 不完全貫入, 排水しない: TEKIYOU 4
+        Dim pumping As New Form9
+        pumping.Show()
+        pumping.Button903.PerformClick()
+        pumping.Close()
+        Dim unit = FreeFile()
+        FileOpen(unit, Module1.savefile, OpenMode.Random)
+        FilePut(unit, 1000.0#, 125)                         ' a design Q that the aquifer cannot give
+        FileClose(unit)
+        Dim lowering As New Form10
+        lowering.Show()
+        Assert.Equal("8.000", lowering.TextBox1002.Text)    ' H
+        lowering.Close()
+    End Sub
+
 End Class

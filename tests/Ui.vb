@@ -12,8 +12,8 @@ Public Module Ui
 
     ''' <summary>
     ''' Runs the action while answering dialogs: a MsgBoxResult clicks that button of the next
-    ''' message box, a String types that path into the next file dialog and accepts it, Nothing
-    ''' cancels the next file dialog.
+    ''' message box, a String types that path into the next file dialog or that text into the next
+    ''' input box and accepts it, Nothing cancels the next file dialog or input box.
     ''' </summary>
     Public Sub Run(ByVal action As Action, ByVal ParamArray replies() As Object)
         Answers.Clear()
@@ -57,6 +57,12 @@ Public Module Ui
                         Answers.Dequeue()
                         chosen.PerformClick()
                     End If
+                ElseIf frm.GetType() Is GetType(Form) AndAlso frm.CancelButton IsNot Nothing Then
+                    ' InputBox: a String is typed and accepted, Nothing cancels.
+                    Dim typed As String = Nothing
+                    If Answers.Count > 0 Then typed = CStr(Answers.Dequeue()) Else Answers.Enqueue("unmatched: " & frm.Text)
+                    If typed IsNot Nothing Then frm.Controls.OfType(Of TextBox)().First().Text = typed
+                    DirectCast(If(typed Is Nothing, frm.CancelButton, frm.AcceptButton), Button).PerformClick()
                 ElseIf name = "DialogForm" Then
                     Dim reply = Answers.Dequeue()
                     Dim dlg = frm.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
