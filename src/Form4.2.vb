@@ -4,35 +4,41 @@ Partial Public Class Form4
     Inherits System.Windows.Forms.Form
 
 
+    ''' <summary>
+    ''' The number in a box, read as its text shows it (so "14,400.000" is 14400). A blank box, or
+    ''' text that is no number, counts as 0.
+    ''' </summary>
+    Private Function BoxValue(ByVal BOX As TextBox) As Double
+        If IsNumeric(BOX.Text) Then Return CDbl(BOX.Text)
+        Return 0.0#
+    End Function
+
     Private Sub Button401_Click(sender As Object, e As EventArgs) Handles Button401.Click
         Dim HHOOKKPP As IntPtr
         Dim TTHHRREEAADD As Integer
         ' Msg is shared by every form: a warning answered earlier would stop this save below.
         Msg = 0
-        '保存用データファイルをオープン
-        filenum = FreeFile()
-        FileOpen(filenum, savefile, OpenMode.Random)
         '--- テキストボックスの値を変数に転送
-        C(1) = TextBox401.Text '地下水位（深さ）
-        C(2) = TextBox402.Text '初期水位～帯水層深さ
-        U(0) = TextBox401.Text
-        U(1) = TextBox402.Text
+        C(1) = BoxValue(TextBox401) '地下水位（深さ）
+        C(2) = BoxValue(TextBox402) '初期水位～帯水層深さ
+        U(0) = BoxValue(TextBox401)
+        U(1) = BoxValue(TextBox402)
         '★場所の条件（内水面上の地盤から帯水層までの深さを入力させる）
         Select Case TEKIYOU
             Case 1, 6
-                C(3) = TextBox22.Text '内水面上～帯水面上の深さ（ｍ）
+                C(3) = BoxValue(TextBox22) '内水面上～帯水面上の深さ（ｍ）
                 NAISUI = 0.0#
             Case 2, 7
-                C(3) = TextBox22.Text
-                NAISUI = TextBox21.Text '内水面上の地盤～初期水位の深さ(ｍ)
+                C(3) = BoxValue(TextBox22)
+                NAISUI = BoxValue(TextBox21) '内水面上の地盤～初期水位の深さ(ｍ)
             Case 3, 5, 8, 9, 10
                 C(3) = C(2)
                 NAISUI = 0.0#
             Case 4 '★
                 C(3) = C(2)
-                NAISUI = TextBox21.Text
+                NAISUI = BoxValue(TextBox21)
             Case 11
-                T(18) = CDbl(TextBox22.Text)
+                T(18) = BoxValue(TextBox22)
                 C(3) = T(18)
                 NAISUI = 0.0#
             Case 12
@@ -40,28 +46,25 @@ Partial Public Class Form4
                 C(3) = T(18)
                 NAISUI = 0.0#
         End Select
-        ' NAISUI is written here before any check, so record 73 changes even when the entries are
-        ' rejected later.
-        FilePut(filenum, NAISUI, 73)
-        C(4) = TextBox404.Text '水位低下量（ｍ）
+        C(4) = BoxValue(TextBox404) '水位低下量（ｍ）
 
-        C(5) = TextBox405.Text '揚水能力の半径(㎥/min)
-        C(7) = TextBox407.Text '排水ポンプ効率
+        C(5) = BoxValue(TextBox405) '揚水能力の半径(㎥/min)
+        C(7) = BoxValue(TextBox407) '排水ポンプ効率
 
         ' When D(0) is 1 (steady only), the duration is fixed at 14400 and the storage coefficient at 1.0.
         If D(0) <> 1.0# Then
-            C(6) = TextBox406.Text '揚水の継続時間(min)
-            C(9) = TextBox409.Text '貯留係数
+            C(6) = BoxValue(TextBox406) '揚水の継続時間(min)
+            C(9) = BoxValue(TextBox409) '貯留係数
         Else
             C(6) = 14400.0#
             C(9) = 1.0#
         End If
-        C(10) = TextBox410.Text  '揚水の安全率
+        C(10) = BoxValue(TextBox410)  '揚水の安全率
         '--- 止水壁データの確認ミスされているので追加
         If SISUI = 1.0# Then '・止水壁データ
-            KEISU(14) = TextBox23.Text
-            KEISU(15) = TextBox24.Text
-            KEISU(12) = TextBox25.Text
+            KEISU(14) = BoxValue(TextBox23)
+            KEISU(15) = BoxValue(TextBox24)
+            KEISU(12) = BoxValue(TextBox25)
             ' KEISU(12) is kept as entered and KEISU(13) in the converted unit. The no-wall
             ' defaults below keep the same pair, 0.0005 converted.
             KEISU(13) = KEISU(12) * KANZAN
@@ -121,15 +124,16 @@ Partial Public Class Form4
             If KEISU(14) < 0 Then
                 Msg = MsgBox("止水壁の厚さは0以上です", MsgBoxStyle.OkOnly, "止水壁データ入力ミスor未入力")
             ElseIf KEISU(14) > 1.0# Then
+                Dim EARLIER As Integer = Msg
                 Msg = MsgBox("止水壁の厚さが1.0m以上です。変更しますか", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "止水壁厚の変更？")
                 ' 6 is Yes. Setting Msg to 1 sends the form back for editing at the stop below. A
-                ' No keeps the thickness, and the 0 lets the save go on unless a later check sets
-                ' Msg again.
+                ' No keeps the thickness, and the save goes on unless an earlier or a later check
+                ' has stopped it.
                 If Msg = 6 Then
                     Msg = 1
                 Else
                     Msg = MsgBox("止水壁の厚さは変更しません", MsgBoxStyle.OkOnly, "止水壁厚の変更なし")
-                    Msg = 0
+                    Msg = EARLIER
                 End If
             End If
             ' The wall must reach the lowered level. Example: water at 2 m with a 3 m drawdown
@@ -195,8 +199,8 @@ Partial Public Class Form4
             KEISU(2) = 0.0#
             DT(1, 1) = 0.0#
         Else
-            DT(1, 0) = CDbl(TextBox3.Text)
-            KEISU(2) = CDbl(TextBox4.Text)
+            DT(1, 0) = BoxValue(TextBox3)
+            KEISU(2) = BoxValue(TextBox4)
             DT(1, 1) = KEISU(2) * KANZAN
         End If
         If TextBox5.Text = "" Then '層厚が入力されていない
@@ -204,8 +208,8 @@ Partial Public Class Form4
             KEISU(3) = 0.0#
             DT(2, 1) = 0.0#
         Else
-            DT(2, 0) = CDbl(TextBox5.Text)
-            KEISU(3) = CDbl(TextBox6.Text)
+            DT(2, 0) = BoxValue(TextBox5)
+            KEISU(3) = BoxValue(TextBox6)
             DT(2, 1) = KEISU(3) * KANZAN
         End If
         If TextBox7.Text = "" Then '層厚が入力されていない
@@ -213,8 +217,8 @@ Partial Public Class Form4
             KEISU(4) = 0.0#
             DT(3, 1) = 0.0#
         Else
-            DT(3, 0) = CDbl(TextBox7.Text)
-            KEISU(4) = CDbl(TextBox8.Text)
+            DT(3, 0) = BoxValue(TextBox7)
+            KEISU(4) = BoxValue(TextBox8)
             DT(3, 1) = KEISU(4) * KANZAN
         End If
         If TextBox9.Text = "" Then '層厚が入力されていない
@@ -222,8 +226,8 @@ Partial Public Class Form4
             KEISU(5) = 0.0#
             DT(4, 1) = 0.0#
         Else
-            DT(4, 0) = CDbl(TextBox9.Text)
-            KEISU(5) = CDbl(TextBox10.Text)
+            DT(4, 0) = BoxValue(TextBox9)
+            KEISU(5) = BoxValue(TextBox10)
             DT(4, 1) = KEISU(5) * KANZAN
         End If
         If TextBox11.Text = "" Then '層厚が入力されていない
@@ -231,8 +235,8 @@ Partial Public Class Form4
             KEISU(6) = 0.0#
             DT(5, 1) = 0.0#
         Else
-            DT(5, 0) = CDbl(TextBox11.Text)
-            KEISU(6) = CDbl(TextBox12.Text)
+            DT(5, 0) = BoxValue(TextBox11)
+            KEISU(6) = BoxValue(TextBox12)
             DT(5, 1) = KEISU(6) * KANZAN
         End If
         If TextBox13.Text = "" Then '層厚が入力されていない
@@ -240,8 +244,8 @@ Partial Public Class Form4
             KEISU(7) = 0.0#
             DT(6, 1) = 0.0#
         Else
-            DT(6, 0) = CDbl(TextBox13.Text)
-            KEISU(7) = CDbl(TextBox14.Text)
+            DT(6, 0) = BoxValue(TextBox13)
+            KEISU(7) = BoxValue(TextBox14)
             DT(6, 1) = KEISU(7) * KANZAN
         End If
         If TextBox15.Text = "" Then '層厚が入力されていない
@@ -249,8 +253,8 @@ Partial Public Class Form4
             KEISU(8) = 0.0#
             DT(7, 1) = 0.0#
         Else
-            DT(7, 0) = CDbl(TextBox15.Text)
-            KEISU(8) = CDbl(TextBox16.Text)
+            DT(7, 0) = BoxValue(TextBox15)
+            KEISU(8) = BoxValue(TextBox16)
             DT(7, 1) = KEISU(8) * KANZAN
         End If
         If TextBox17.Text = "" Then '層厚が入力されていない
@@ -258,8 +262,8 @@ Partial Public Class Form4
             KEISU(9) = 0.0#
             DT(8, 1) = 0.0#
         Else
-            DT(8, 0) = CDbl(TextBox17.Text)
-            KEISU(9) = CDbl(TextBox18.Text)
+            DT(8, 0) = BoxValue(TextBox17)
+            KEISU(9) = BoxValue(TextBox18)
             DT(8, 1) = KEISU(9) * KANZAN
         End If
         If TextBox19.Text = "" Then '層厚が入力されていない
@@ -267,8 +271,8 @@ Partial Public Class Form4
             KEISU(10) = 0.0#
             DT(9, 1) = 0.0#
         Else
-            DT(9, 0) = CDbl(TextBox19.Text)
-            KEISU(10) = CDbl(TextBox20.Text)
+            DT(9, 0) = BoxValue(TextBox19)
+            KEISU(10) = BoxValue(TextBox20)
             DT(9, 1) = KEISU(10) * KANZAN
         End If
         T1 = 0.0#
@@ -503,7 +507,9 @@ Partial Public Class Form4
             End If
             T1 = T1 + DT(I, 0)
             '揚水したい地下水位以深の地層であることをチェックしながら加算している
-            If C(1) + C(4) < T1 Then
+            ' A lowered level right on a layer's base counts as in that layer, so layers that
+            ' end exactly there still find it.
+            If C(1) + C(4) <= T1 Then
                 H(9) = C(1) + C(4) - T2
                 H(8) = I + 1
                 I5 = I + 1
@@ -540,6 +546,11 @@ Partial Public Class Form4
             End If
         End If
 
+        '保存用データファイルをオープン: the checks above leave without it, so nothing is written
+        ' for entries that they reject.
+        filenum = FreeFile()
+        FileOpen(filenum, savefile, OpenMode.Random)
+        FilePut(filenum, NAISUI, 73)
         If C(4) < 0.0# Then ' 水位低下量が0より小さい
             Msg = MsgBox("水位低下量が未入力か0以下です", MsgBoxStyle.OkOnly, "水位低下量入力ミス")
             FileClose(filenum)

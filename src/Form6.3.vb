@@ -141,9 +141,12 @@ Partial Public Class Form6
             Next I
         Next I1
         objGraphics.Dispose()
+        objSolidBrush.Dispose()
         ' The bitmap is kept as the Image, so the picture box repaints it without calling
-        ' GraphicsRedraw.
+        ' GraphicsRedraw. The one it replaces is freed.
+        Dim OLDIMAGE As Image = PictureBox601.Image
         PictureBox601.Image = objBmpImg
+        If OLDIMAGE IsNot Nothing Then OLDIMAGE.Dispose()
 
     End Sub
     '   ============================================================
@@ -181,10 +184,10 @@ Partial Public Class Form6
     End Sub
     '-------Keypress
     Private Sub TextBox602_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox602.KeyPress
-        ' Only digits and "." get through. Enter fails the same test, so it is marked handled too
-        ' before focus moves.
+        ' Only digits, "." and Backspace get through. Enter fails the same test, so it is marked
+        ' handled too before focus moves.
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -195,7 +198,7 @@ Partial Public Class Form6
     End Sub
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -206,7 +209,7 @@ Partial Public Class Form6
 
     Private Sub TextBox604_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox604.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -217,7 +220,7 @@ Partial Public Class Form6
 
     Private Sub TextBox605_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox605.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -228,7 +231,7 @@ Partial Public Class Form6
 
     Private Sub TextBox606_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox606.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -239,7 +242,7 @@ Partial Public Class Form6
 
     Private Sub TextBox607_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox607.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -253,7 +256,7 @@ Partial Public Class Form6
     ''' </summary>
     Private Sub TextBox608_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox608.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -264,7 +267,7 @@ Partial Public Class Form6
 
     Private Sub TextBox609_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox609.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -275,7 +278,7 @@ Partial Public Class Form6
 
     Private Sub TextBox610_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox610.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -289,7 +292,7 @@ Partial Public Class Form6
     ''' </summary>
     Private Sub TextBox611_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox611.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -300,7 +303,7 @@ Partial Public Class Form6
 
     Private Sub TextBox612_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox612.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -311,7 +314,7 @@ Partial Public Class Form6
 
     Private Sub TextBox613_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox613.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -325,7 +328,7 @@ Partial Public Class Form6
     ''' </summary>
     Private Sub TextBox614_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox614.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -336,7 +339,7 @@ Partial Public Class Form6
 
     Private Sub TextBox615_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox615.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -347,7 +350,7 @@ Partial Public Class Form6
 
     Private Sub TextBox616_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox616.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -361,7 +364,7 @@ Partial Public Class Form6
     ''' </summary>
     Private Sub TextBox617_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox617.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -372,7 +375,7 @@ Partial Public Class Form6
 
     Private Sub TextBox618_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox618.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ
@@ -383,7 +386,7 @@ Partial Public Class Form6
 
     Private Sub TextBox619_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox619.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) _
-        And CStr(e.KeyChar) <> "." Then
+        And CStr(e.KeyChar) <> "." And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
         End If
         '--文字がEnterKeyなら次の入力欄へ

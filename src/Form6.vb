@@ -81,6 +81,7 @@ Partial Public Class Form6
         Next I
 
         If D(1) = 1 Then ' 任意形状の場合
+            FileGet(filenum, D(5), 8) ' the count checked here is the file's
             If D(5) = 0 Then
                 Msg = MsgBox("任意形状範囲データが未入力です", MsgBoxStyle.OkOnly, "データ入力不足")
                 If Msg = 1 Then
@@ -147,9 +148,8 @@ Partial Public Class Form6
                 End If
             End If
         End If
-        ' NEWF is compared with 9999 here but with 999999 elsewhere.
         If D(3) <> 1 Then
-            If NEWF <> 9999 Then
+            If NEWF <> 999999 Then
                 TextBox604.Text = Format(D(13), "###,##0")
             End If
         End If

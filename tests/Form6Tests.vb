@@ -69,4 +69,14 @@ Public Class Form6Tests
         Assert.Equal(200.0#, Work.Rec(61))
     End Sub
 
+    <Fact>
+    Public Sub NumberBoxesTakeBackspace()
+        Dim pipes As New Form6
+        For Each key In New Char() {ControlChars.Back, "a"c}
+            Dim press As New KeyPressEventArgs(key)
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pipes.TextBox604, New Object() {press})
+            Assert.Equal(key = "a"c, press.Handled)
+        Next
+    End Sub
+
 End Class

@@ -21,6 +21,12 @@ Public Module Steps
     ''' Kw = 0.0005 where Form2 chose one; answers the questions.
     ''' </summary>
     Public Sub Groundwater(ByVal ParamArray replies() As Object)
+        Dim state = GroundwaterForm()
+        Ui.Run(Sub() state.Button401.PerformClick(), If(replies.Length = 0, New Object() {MsgBoxResult.Yes}, replies))
+    End Sub
+
+    ''' <summary>Form4 shown and filled as Groundwater fills it, before OK.</summary>
+    Public Function GroundwaterForm() As Form4
         Dim state As New Form4
         state.Show()
         state.TextBox401.Text = "2"
@@ -42,8 +48,8 @@ Public Module Steps
         state.TextBox4.Text = "0.02"
         state.TextBox5.Text = "4"
         state.TextBox6.Text = "0.03"
-        Ui.Run(Sub() state.Button401.PerformClick(), If(replies.Length = 0, New Object() {MsgBoxResult.Yes}, replies))
-    End Sub
+        Return state
+    End Function
 
     ''' <summary>
     ''' 仮想井戸半径・形状 through Form3: a 20 m × 10 m rectangle, r = 5 m, L = 30 m, with the method
