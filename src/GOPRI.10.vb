@@ -14,6 +14,8 @@ Partial Public Class GOPRI
         FONTA = FontDialogA.Font
         FONTB = FontDialogB.Font
         FONTC = FontDialogC.Font
+        ' The fonts of the last print are freed before new ones take their place.
+        If FONTAP IsNot Nothing Then FONTAP.Dispose() : FONTSP.Dispose() : FONTMP.Dispose()
         FONTAP = New Font("MS UI Gothic", 11, FontStyle.Regular)
         FONTSP = New Font("MS UI Gothic", 14, FontStyle.Regular)
         FONTMP = New Font("MS UI Gothic", 9, FontStyle.Regular)

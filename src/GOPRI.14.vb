@@ -363,7 +363,7 @@ Partial Public Class GOPRI
                     LINE6 = .MeasureString("π・ｋ（Ｈ ", FONTAP).Width
                     LINE7 = .MeasureString("π・ｋ（Ｈ －ｈ ", FONTAP).Width
 
-                    .DrawString("π・ｋ・（Ｈ －ｈ ）", FONTAP, Brushes.Black, TABSET(5) + LINE3 + (LINE4 / 2), Y5, stringFormat01)
+                    .DrawString("π・ｋ（Ｈ －ｈ ）", FONTAP, Brushes.Black, TABSET(5) + LINE3 + (LINE4 / 2), Y5, stringFormat01)
                     .DrawString("2", FONTMP, Brushes.Black, TABSET(5) + LINE3 + LINE6, Y5 - 2)
                     .DrawString("2", FONTMP, Brushes.Black, TABSET(5) + LINE3 + LINE7, Y5 - 2)
 

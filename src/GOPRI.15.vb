@@ -215,7 +215,7 @@ Partial Public Class GOPRI
 						LINE4 = CInt(.MeasureString("π・ｋ（Ｈi2－ｈi2）", FONTAP).Width)
 						LINE6 = CInt(.MeasureString("π・ｋ（Ｈi ", FONTAP).Width)
 						LINE7 = CInt(.MeasureString("π・ｋ（Ｈi －ｈi ", FONTAP).Width)
-						.DrawString("π・ｋ・（Ｈi －ｈi ）", FONTAP, Brushes.Black, TABSET(5) + LINE3 + LINE4 / 2, Y5, stringFormat01)
+						.DrawString("π・ｋ（Ｈi －ｈi ）", FONTAP, Brushes.Black, TABSET(5) + LINE3 + LINE4 / 2, Y5, stringFormat01)
 						.DrawString("2", FONTMP, Brushes.Black, TABSET(5) + LINE3 + LINE6, Y5 - 2)
 						.DrawString("2", FONTMP, Brushes.Black, TABSET(5) + LINE3 + LINE7, Y5 - 2)
 						.DrawString("Ｑoi＝ ", FONTAP, Brushes.Black, TABSET(5), Y5 + 10)

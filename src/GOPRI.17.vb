@@ -269,8 +269,7 @@ Partial Public Class GOPRI
             PR(980) = Format(QT1, "###,##0.000")
             PR(981) = Format(QT2, "###,##0.000")
             PR(982) = Format(ST1, "###,##0.000")
-            ' When the totals are equal this prints "<". A stage row with equal counts prints ">",
-            ' because the row test below is a strict "<".
+            ' When the totals are equal this prints "<", and so does a stage row with equal counts.
             If ST1 <= ST2 Then
                 PR(983) = Format(ST2, "<    #,##0")
             Else
@@ -286,13 +285,13 @@ Partial Public Class GOPRI
                 If D(0) = 1 Then
                     ' Rows are numbered I = 1 to D(13), but the K, G and W arrays are indexed from
                     ' stage 0, hence I - 1.
-                    If K(I - 1, 4) < W(0, I - 1) Then
+                    If K(I - 1, 4) <= W(0, I - 1) Then
                         .DrawString("<    " & DAT1, FONTAP, System.Drawing.Brushes.Black, 128 + 80 + 8 * 12 + 90 + 90 - 4, J5, stringFormat02)
                     Else
                         .DrawString(">    " & DAT1, FONTAP, System.Drawing.Brushes.Black, 128 + 80 + 8 * 12 + 90 + 90 - 4, J5, stringFormat02)
                     End If
                 Else
-                    If G(I - 1, 4) < W(0, I - 1) Then
+                    If G(I - 1, 4) <= W(0, I - 1) Then
                         .DrawString("<    " & DAT1, FONTAP, System.Drawing.Brushes.Black, 128 + 80 + 8 * 12 + 90 + 90 - 4, J5, stringFormat02)
                     Else
                         .DrawString(">    " & DAT1, FONTAP, System.Drawing.Brushes.Black, 128 + 80 + 8 * 12 + 90 + 90 - 4, J5, stringFormat02)

@@ -109,11 +109,10 @@ Partial Public Class GOPRI
                 .DrawString(PR(J6), FONTAP, Brushes.Black, 370, J5, stringFormat02)
                 .DrawString(PR(984), FONTAP, Brushes.Black, 482, J5, stringFormat02)
                 If (D(0) = 1) Then
-                    ' Adding 0.5 before rounding raises a fractional need to the next whole pump.
-                    ' For example, 2.3 becomes 2.8 and rounds to 3.
-                    PONPCO = Math.Round(K(I - 1, 6) + 0.5, 0)
+                    ' A fractional need is raised to the next whole pump: 2.3 gives 3, and 3.0 stays 3.
+                    PONPCO = Math.Ceiling(K(I - 1, 6))
                 Else
-                    PONPCO = Math.Round(G(I - 1, 6) + 0.5, 0)
+                    PONPCO = Math.Ceiling(G(I - 1, 6))
                 End If
 
                 .DrawString(PR(J6 + 3) + " → " + CStr(PONPCO), FONTAP, Brushes.Black, 594, J5, stringFormat02)
@@ -341,7 +340,9 @@ Partial Public Class GOPRI
 
         MS = ListBox1.SelectedItem
         ' The first two characters of the item are read as a number, so "12 pt" gives 12. The
-        ' result must lie within the control's Minimum and Maximum, or setting Value throws.
+        ' result must lie within the control's Minimum and Maximum, or setting Value throws: the
+        ' blank and heading rows of the contents give 0 and keep the page.
+        If Val(Microsoft.VisualBasic.Left(MS, 2)) < NumericUpDown1.Minimum Then Exit Sub
         NumericUpDown1.Value = Val(Microsoft.VisualBasic.Left(MS, 2))
 
         PageSet()

@@ -284,7 +284,7 @@ Partial Public Class GOPRI
                 ' their row.
                 .DrawString(NXXA, FONTST, Brushes.Black, XXTOP - .MeasureString(NXXA, FONTST).Width, (NXXA * NXXB + YYTOP + NXXB / 2) - .MeasureString(NXXA, FONTST).Height / 2)
             Next
-
+            Pen1.Dispose()
         End With
     End Sub
 

@@ -330,6 +330,7 @@ Partial Public Class GOPRI
             PL.DrawLine(System.Drawing.Pens.Black, X1, Y1, X2, Y2)
             PL.DrawString(TBNO, FONTAP, Brushes.Black, X1, Y1)
         Next
+        PEN1.Dispose()
     End Sub
 
 

@@ -70,6 +70,7 @@ Partial Public Class GOPRI
                     End If
                 Next
             Next
+            Hatch.Dispose()
         End With
     End Sub
 
@@ -254,7 +255,7 @@ Partial Public Class GOPRI
             .ResetTransform() '回転ｳｨﾝﾄﾞｳの座標を戻す
 
             LINE1 = Len(PTEXT(19)) * 4
-            .TranslateTransform(VIEWX(9) - 16, (VIEWY(5) + VIEWY(1)) / 2 + LINE1)
+            .TranslateTransform(VIEWX(9) - 16, (VIEWY(5) + VIEWY(2)) / 2 + LINE1)
             .RotateTransform(-90)
             .DrawString(PTEXT(19), FONTAP, Brushes.Black, 0, 0)
             .ResetTransform() '回転ｳｨﾝﾄﾞｳの座標を戻す
@@ -278,6 +279,7 @@ Partial Public Class GOPRI
             .DrawLine(Pens.Black, VIEWX(0) - 15, VIEWY(6) + 3, VIEWX(0) + 15, VIEWY(6) + 3)
             .DrawLine(Pens.Black, VIEWX(0) - 10, VIEWY(6) + 6, VIEWX(0) + 10, VIEWY(6) + 6)
             .DrawLine(Pens.Black, VIEWX(0) - 5, VIEWY(6) + 9, VIEWX(0) + 5, VIEWY(6) + 9)
+            Hatch.Dispose() : Hatch1.Dispose()
         End With
     End Sub
 End Class

@@ -164,6 +164,7 @@ Partial Public Class GOPRI
 			.DrawLine(Pens.Black, CInt(VIEWX(9) - 5), CInt(VIEWY(4) + 9), CInt(VIEWX(9) + 5), CInt(VIEWY(4) + 9))
 			.DrawString("初期水位", FONTAP, Brushes.Black, CInt(VIEWX(7) + 16), CInt(VIEWY(2) - 16))
 			.DrawString("低下水位", FONTAP, Brushes.Black, CInt(VIEWX(9) + 16), CInt(VIEWY(6) - 16))
+			O2P.Dispose() : O2B.Dispose()
 		End With
 	End Sub
 End Class

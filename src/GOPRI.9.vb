@@ -178,6 +178,7 @@ Partial Public Class GOPRI
         ' stringFormat02.
         WV.DrawString("初期水位", FONTAP, Brushes.Black, VIEWX(7) + 16, VIEWY(2) - 16)
         WV.DrawString("低下水位", FONTAP, Brushes.Black, VIEWX(9) + 16, VIEWY(6) - 16)
+        MYPEN01.Dispose() : MYHB.Dispose()
     End Sub
 
     '----------

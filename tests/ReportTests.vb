@@ -84,4 +84,19 @@ Public Class ReportTests
         Assert.Equal("試験会社", Work.RecText(800))
     End Sub
 
+    <Fact>
+    Public Sub ContentsHeadingKeepsThePage()
+        Prepared(Nothing)
+        Dim report As New GOPRI
+        Ui.Run(Sub()
+                   report.Show()
+                   Settle()
+                   report.ListBox1.SelectedIndex = 5                ' " 3:　2.仮想井戸半径・形状範囲"
+                   report.ListBox1.SelectedIndex = 1                ' the 目次 heading
+                   Settle()
+               End Sub)
+        Assert.Equal(3D, report.NumericUpDown1.Value)
+        report.Close()
+    End Sub
+
 End Class
