@@ -1,13 +1,19 @@
 ''' <summary>揚水量・ウェルポイント総本数の決定 (Form9) and 単一井戸 (Form10).</summary>
 Public Class Form9Tests
 
+    ''' <summary>The input forms with Form2's buttons given, then Form9's 計算処理.</summary>
+    Private Shared Function Calculated(ByVal ParamArray basicButtons() As Integer) As Form9
+        Steps.Inputs(Nothing, basicButtons)
+        Dim pumping As New Form9
+        pumping.Show()
+        pumping.Button903.PerformClick()
+        Return pumping
+    End Function
+
     <Fact>
     Public Sub ReopenedForm9ShowsWhatItCalculated()
         For Each mode In New Integer() {201, 202}
-            Steps.Inputs(Nothing, mode)
-            Dim pumping As New Form9
-            pumping.Show()
-            pumping.Button903.PerformClick()
+            Dim pumping = Calculated(mode)
             Dim shown = New String() {pumping.TextBox908.Text, pumping.TextBox911.Text, pumping.TextBox919.Text, pumping.TextBox922.Text}
             pumping.Close()
             Dim again As New Form9
@@ -23,11 +29,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub SteadyAndUnsteadyKeepTypedStorageAndThickness()
-        Steps.Inputs(Nothing, 203, 204)                                    ' 定常・非定常, 被圧
-        Dim pumping As New Form9
-        pumping.Show()
-        pumping.Button903.PerformClick()
-        pumping.Close()
+        Calculated(203, 204).Close()                                       ' 定常・非定常, 被圧
         Dim R = 3000 * 3 * Math.Sqrt(0.023 / 60), radius = Math.Sqrt(200 / Math.PI), trans = 0.023 * 8
         Dim u = radius ^ 2 * 0.0001 / (4 * trans * 14400)
         Assert.Equal(0.0001, Work.Rec(58), 9)               ' s as typed
@@ -37,11 +39,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub Form10ShowsTheUnsteadySDItDrew()
-        Steps.Inputs(Nothing, 202, 215)
-        Dim pumping As New Form9
-        pumping.Show()
-        pumping.Button903.PerformClick()
-        pumping.Close()
+        Calculated(202, 215).Close()
         Dim lowering As New Form10
         lowering.Show()
         Assert.Equal(Format(Module1.U(28), "###,##0.000"), lowering.TextBox1008.Text)
@@ -51,10 +49,7 @@ Public Class Form9Tests
     <Fact>
     Public Sub InstalledCountTakesCountsOnly()
         For Each mode In New Integer() {201, 202}
-            Steps.Inputs(Nothing, mode)
-            Dim pumping As New Form9
-            pumping.Show()
-            pumping.Button903.PerformClick()
+            Dim pumping = Calculated(mode)
             Dim page = If(mode = 201, pumping.TabPage901, pumping.TabPage902)
             Dim click As Action = Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page, New Object() {EventArgs.Empty})
             ' Text that is no count is refused as a count below the design value is.
@@ -69,11 +64,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub Form10TakesTheWholeThicknessWhenTheHeadFallsBelowTheBase()
-        Steps.Inputs(Nothing, 209, 213)                     ' 不完全貫入, 排水しない: TEKIYOU 4
-        Dim pumping As New Form9
-        pumping.Show()
-        pumping.Button903.PerformClick()
-        pumping.Close()
+        Calculated(209, 213).Close()                        ' 不完全貫入, 排水しない: TEKIYOU 4
         Dim unit = FreeFile()
         FileOpen(unit, Module1.savefile, OpenMode.Random)
         FilePut(unit, 1000.0#, 125)                         ' a design Q that the aquifer cannot give
