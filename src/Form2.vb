@@ -61,7 +61,7 @@ Public Class Form2
         TOUSUI = ComboBox201.SelectedIndex + 1
         KANZAN = Choose(TOUSUI, 1.0#, 60.0#, 0.01#, 0.6#)
 
-        ' 適用式 (GOPRI.10): 1-10 are steady, 11 and 12 unsteady.
+        ' 適用式 (GOPRI.DesignConditions): 1-10 are steady, 11 and 12 unsteady.
         If D(0) <> 1 Then
             TEKIYOU = If(C(0) = 1, 11, 12)
         ElseIf MODEL = 1 Then

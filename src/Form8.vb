@@ -237,7 +237,7 @@ J900:
     End Function
 
     ''' <summary>
-    ''' Qoi of the stage by TEKIYOU, Form9's formulas with the stage's k, R, Hi and hi (GOPRI.15).
+    ''' Qoi of the stage by TEKIYOU, Form9's formulas with the stage's k, R, Hi and hi (GOPRI.StagePumping).
     ''' </summary>
     Private Function SteadyQ(ByVal KK As Double, ByVal RR As Double, ByVal HH As Double, ByVal HL As Double, ByVal DS As Double) As Double
         Select Case TEKIYOU
