@@ -14,8 +14,8 @@ Partial Public Class Form4
     End Function
 
     Private Sub Button401_Click(sender As Object, e As EventArgs) Handles Button401.Click
-        Dim HHOOKKPP As IntPtr
-        Dim TTHHRREEAADD As Integer
+        Dim hInstance As IntPtr
+        Dim hThread As Integer
         ' Msg is shared by every form: a warning answered earlier would stop this save below.
         Msg = 0
         '--- テキストボックスの値を変数に転送
@@ -583,9 +583,9 @@ Partial Public Class Form4
         ' -6 asks for the window's module instance. Hook type 5 (CBT) is installed on this thread
         ' only, before the question box is shown. If installing fails, no question is asked and
         ' Msg stays 0, so the averages are taken as accepted.
-        HHOOKKPP = GetWindowLong(Me.Handle, -6)
-        TTHHRREEAADD = GetCurrentThreadId()
-        intHookProcHandle = SetWindowsHookEx(5, AddressOf CBTProc, HHOOKKPP, TTHHRREEAADD)
+        hInstance = GetWindowLong(Me.Handle, -6)
+        hThread = GetCurrentThreadId()
+        intHookProcHandle = SetWindowsHookEx(5, AddressOf CBTProc, hInstance, hThread)
         If (intHookProcHandle <> 0) Then
             Msg = MsgBox("透水係数の平均値はOKですか", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "入力値の確認")
         End If

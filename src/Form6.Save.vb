@@ -487,10 +487,10 @@ J615:
 
         ' The CBT hook is set on the current thread only, just before the message box. The
         ' confirmation is asked only when the hook was set.
-        Dim hStyle As IntPtr, hThread As Integer
-        hStyle = GetWindowLong(Me.Handle, GWL_HINSTANCE)
+        Dim hInstance As IntPtr, hThread As Integer
+        hInstance = GetWindowLong(Me.Handle, GWL_HINSTANCE)
         hThread = GetCurrentThreadId()
-        intHookProcHandle = SetWindowsHookEx(WH_CBT, AddressOf CBTProc, hStyle, hThread)
+        intHookProcHandle = SetWindowsHookEx(WH_CBT, AddressOf CBTProc, hInstance, hThread)
         If (intHookProcHandle <> 0) Then
             GraphicsCALC()
             Msg1 = MsgBox("入力終了ＯＫ", MsgBoxStyle.YesNo)
@@ -558,8 +558,8 @@ J615:
 J380:
         Me.Close()
         Me.DialogResult = DialogResult.OK
-        Dim clie As New QUADEMEX.Form6
-        clie.ShowDialog()
+        Dim frm6 As New QUADEMEX.Form6
+        frm6.ShowDialog()
 
     End Sub
 End Class

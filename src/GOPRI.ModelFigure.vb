@@ -20,13 +20,13 @@ Partial Public Class GOPRI
 			Y3 = Y1
 			.DrawEllipse(Pens.Black, X2, Y2, WELLR * 2, WELLR * 2)
 			.DrawEllipse(Pens.Black, X1 - 3, Y1 - 3, 6, 6)
-			.DrawLine(Pens.Black, CInt(X1), CInt(Y1), CInt(X3), CInt(Y3))
+			.DrawLine(Pens.Black, X1, Y1, X3, Y3)
 			' Two short strokes at each end turn the centre-to-edge line into a double-headed
 			' radius arrow.
-			.DrawLine(Pens.Black, CInt(X1), CInt(Y1), CInt(X1 + 4), CInt(Y1 - 2))
-			.DrawLine(Pens.Black, CInt(X1), CInt(Y1), CInt(X1 + 4), CInt(Y1 + 2))
-			.DrawLine(Pens.Black, CInt(X3), CInt(Y3), CInt(X3 - 4), CInt(Y3 - 2))
-			.DrawLine(Pens.Black, CInt(X3), CInt(Y3), CInt(X3 - 4), CInt(Y3 + 2))
+			.DrawLine(Pens.Black, X1, Y1, X1 + 4, Y1 - 2)
+			.DrawLine(Pens.Black, X1, Y1, X1 + 4, Y1 + 2)
+			.DrawLine(Pens.Black, X3, Y3, X3 - 4, Y3 - 2)
+			.DrawLine(Pens.Black, X3, Y3, X3 - 4, Y3 + 2)
 			TBNO = "中心(" & PR(708) & "," & PR(709) & ")"
 			' The centre label's width is measured first so the radius text can start 8 px after
 			' it on the same line, 16 px above the centre.
@@ -34,8 +34,8 @@ Partial Public Class GOPRI
 			' Three decimals with thousands separators, e.g. a radius of 1234.5 prints as
 			' 1,234.500.
 			DAT1 = Format(D(10), "ｒ＝###,##0.000 m")
-			.DrawString(TBNO, FONTAP, Brushes.Black, CInt(X1 + 4), CInt(Y1 - 16))
-			.DrawString(DAT1, FONTAP, Brushes.Black, CInt(X1 + 8 + LINE1), CInt(Y1 - 16))
+			.DrawString(TBNO, FONTAP, Brushes.Black, X1 + 4, Y1 - 16)
+			.DrawString(DAT1, FONTAP, Brushes.Black, X1 + 8 + LINE1, Y1 - 16)
 		End With
 	End Sub
 	
@@ -94,10 +94,10 @@ Partial Public Class GOPRI
 			' First well: a pipe from the ground at x 220 down to y 840, a 10 × 39 box below it
 			' and a 6 px circle at the top.
 			.DrawLine(Pens.Black, VIEWX(3), VIEWY(1), VIEWX(3), VIEWY(7))
-			.DrawRectangle(Pens.Black, CInt(VIEWX(3) - 5), VIEWY(7), 10, 39)
+			.DrawRectangle(Pens.Black, VIEWX(3) - 5, VIEWY(7), 10, 39)
 			.DrawEllipse(Pens.Black, VIEWX(3) - 3, VIEWY(1) - 6, 6, 6)
 			.DrawLine(Pens.Black, VIEWX(6), VIEWY(3), VIEWX(6), VIEWY(8))
-			.DrawRectangle(Pens.Black, CInt(VIEWX(6) - 5), VIEWY(8), 10, 39)
+			.DrawRectangle(Pens.Black, VIEWX(6) - 5, VIEWY(8), 10, 39)
 			.DrawEllipse(Pens.Black, VIEWX(6) - 3, VIEWY(3) - 6, 6, 6)
 			' The four curves dip into each well. Each starts at a level and ends at the edge of a
 			' well's box, with control points at 0.16 and 0.7 of the drop.
@@ -108,11 +108,11 @@ Partial Public Class GOPRI
 			' Hatching uses diagonal ticks 4 px wide and 8 px high: 16 ticks span x 110 to 174 at
 			' the surface, and 141 span x 110 to 674 along the base line.
 			For I = 0 To 15
-				.DrawLine(Pens.Black, VIEWX(1) + 10 + I * 4, CInt(VIEWY(1) + 8), VIEWX(1) + 10 + (I + 1) * 4, CInt(VIEWY(1)))
+				.DrawLine(Pens.Black, VIEWX(1) + 10 + I * 4, VIEWY(1) + 8, VIEWX(1) + 10 + (I + 1) * 4, VIEWY(1))
 			Next I
 			
 			For I = 0 To 140
-				.DrawLine(Pens.Black, VIEWX(1) + 10 + I * 4, CInt(VIEWY(0) + 8), VIEWX(1) + 10 + (I + 1) * 4, CInt(VIEWY(0)))
+				.DrawLine(Pens.Black, VIEWX(1) + 10 + I * 4, VIEWY(0) + 8, VIEWX(1) + 10 + (I + 1) * 4, VIEWY(0))
 			Next I
 			' X1 and Y1 are reused here as arrowhead half-width 2 and length 4, overwriting the
 			' values WELLRADIUS sets. WELLRADIUS recomputes them from scratch, so the two routines
@@ -120,20 +120,20 @@ Partial Public Class GOPRI
 			X1 = 2
 			Y1 = 4
 			.DrawLine(Pens.Black, VIEWX(2), VIEWY(1), VIEWX(2), VIEWY(2))
-			.DrawLine(Pens.Black, CInt(VIEWX(2)), CInt(VIEWY(1)), CInt(VIEWX(2) - X1), CInt(VIEWY(1) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(2)), CInt(VIEWY(1)), CInt(VIEWX(2) + X1), CInt(VIEWY(1) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(2)), CInt(VIEWY(2)), CInt(VIEWX(2) - X1), CInt(VIEWY(2) - Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(2)), CInt(VIEWY(2)), CInt(VIEWX(2) + X1), CInt(VIEWY(2) - Y1))
+			.DrawLine(Pens.Black, VIEWX(2), VIEWY(1), VIEWX(2) - X1, VIEWY(1) + Y1)
+			.DrawLine(Pens.Black, VIEWX(2), VIEWY(1), VIEWX(2) + X1, VIEWY(1) + Y1)
+			.DrawLine(Pens.Black, VIEWX(2), VIEWY(2), VIEWX(2) - X1, VIEWY(2) - Y1)
+			.DrawLine(Pens.Black, VIEWX(2), VIEWY(2), VIEWX(2) + X1, VIEWY(2) - Y1)
 			.DrawLine(Pens.Black, VIEWX(10), VIEWY(2), VIEWX(10), VIEWY(6))
-			.DrawLine(Pens.Black, CInt(VIEWX(10)), CInt(VIEWY(2)), CInt(VIEWX(10) - X1), CInt(VIEWY(2) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(10)), CInt(VIEWY(2)), CInt(VIEWX(10) + X1), CInt(VIEWY(2) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(10)), CInt(VIEWY(6)), CInt(VIEWX(10) - X1), CInt(VIEWY(6) - Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(10)), CInt(VIEWY(6)), CInt(VIEWX(10) + X1), CInt(VIEWY(6) - Y1))
+			.DrawLine(Pens.Black, VIEWX(10), VIEWY(2), VIEWX(10) - X1, VIEWY(2) + Y1)
+			.DrawLine(Pens.Black, VIEWX(10), VIEWY(2), VIEWX(10) + X1, VIEWY(2) + Y1)
+			.DrawLine(Pens.Black, VIEWX(10), VIEWY(6), VIEWX(10) - X1, VIEWY(6) - Y1)
+			.DrawLine(Pens.Black, VIEWX(10), VIEWY(6), VIEWX(10) + X1, VIEWY(6) - Y1)
 			.DrawLine(Pens.Black, VIEWX(11), VIEWY(2), VIEWX(11), VIEWY(0))
-			.DrawLine(Pens.Black, CInt(VIEWX(11)), CInt(VIEWY(2)), CInt(VIEWX(11) - X1), CInt(VIEWY(2) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(11)), CInt(VIEWY(2)), CInt(VIEWX(11) + X1), CInt(VIEWY(2) + Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(11)), CInt(VIEWY(0)), CInt(VIEWX(11) - X1), CInt(VIEWY(0) - Y1))
-			.DrawLine(Pens.Black, CInt(VIEWX(11)), CInt(VIEWY(0)), CInt(VIEWX(11) + X1), CInt(VIEWY(0) - Y1))
+			.DrawLine(Pens.Black, VIEWX(11), VIEWY(2), VIEWX(11) - X1, VIEWY(2) + Y1)
+			.DrawLine(Pens.Black, VIEWX(11), VIEWY(2), VIEWX(11) + X1, VIEWY(2) + Y1)
+			.DrawLine(Pens.Black, VIEWX(11), VIEWY(0), VIEWX(11) - X1, VIEWY(0) - Y1)
+			.DrawLine(Pens.Black, VIEWX(11), VIEWY(0), VIEWX(11) + X1, VIEWY(0) - Y1)
 			' Labels sit at their dimension line's midpoint less 8 px. S spans y 700 to 900, and H
 			' spans y 700 to the base at 1000.
 			.DrawString("GL", FONTAP, Brushes.Black, VIEWX(2), (VIEWY(1) + VIEWY(2)) / 2 - 8, stringFormat02)
@@ -143,27 +143,27 @@ Partial Public Class GOPRI
 			Y2 = 8
 			' Water-level mark at x 560: a downward triangle 8 px wide with its tip on the level,
 			' and bars of 30, 20 and 10 px below it.
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - X2), CInt(VIEWY(2) - Y2), CInt(VIEWX(9) + X2), CInt(VIEWY(2) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(2)), CInt(VIEWX(9) - X2), CInt(VIEWY(2) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(2)), CInt(VIEWX(9) + X2), CInt(VIEWY(2) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 15), CInt(VIEWY(2) + 3), CInt(VIEWX(9) + 15), CInt(VIEWY(2) + 3))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 10), CInt(VIEWY(2) + 6), CInt(VIEWX(9) + 10), CInt(VIEWY(2) + 6))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 5), CInt(VIEWY(2) + 9), CInt(VIEWX(9) + 5), CInt(VIEWY(2) + 9))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - X2), CInt(VIEWY(6) - Y2), CInt(VIEWX(9) + X2), CInt(VIEWY(6) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(6)), CInt(VIEWX(9) - X2), CInt(VIEWY(6) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(6)), CInt(VIEWX(9) + X2), CInt(VIEWY(6) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 20), VIEWY(6), CInt(VIEWX(9) + 20), VIEWY(6))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 15), CInt(VIEWY(6) + 3), CInt(VIEWX(9) + 15), CInt(VIEWY(6) + 3))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 10), CInt(VIEWY(6) + 6), CInt(VIEWX(9) + 10), CInt(VIEWY(6) + 6))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 5), CInt(VIEWY(6) + 9), CInt(VIEWX(9) + 5), CInt(VIEWY(6) + 9))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - X2), CInt(VIEWY(4) - Y2), CInt(VIEWX(9) + X2), CInt(VIEWY(4) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(4)), CInt(VIEWX(9) - X2), CInt(VIEWY(4) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9)), CInt(VIEWY(4)), CInt(VIEWX(9) + X2), CInt(VIEWY(4) - Y2))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 15), CInt(VIEWY(4) + 3), CInt(VIEWX(9) + 15), CInt(VIEWY(4) + 3))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 10), CInt(VIEWY(4) + 6), CInt(VIEWX(9) + 10), CInt(VIEWY(4) + 6))
-			.DrawLine(Pens.Black, CInt(VIEWX(9) - 5), CInt(VIEWY(4) + 9), CInt(VIEWX(9) + 5), CInt(VIEWY(4) + 9))
-			.DrawString("初期水位", FONTAP, Brushes.Black, CInt(VIEWX(7) + 16), CInt(VIEWY(2) - 16))
-			.DrawString("低下水位", FONTAP, Brushes.Black, CInt(VIEWX(9) + 16), CInt(VIEWY(6) - 16))
+			.DrawLine(Pens.Black, VIEWX(9) - X2, VIEWY(2) - Y2, VIEWX(9) + X2, VIEWY(2) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(2), VIEWX(9) - X2, VIEWY(2) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(2), VIEWX(9) + X2, VIEWY(2) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9) - 15, VIEWY(2) + 3, VIEWX(9) + 15, VIEWY(2) + 3)
+			.DrawLine(Pens.Black, VIEWX(9) - 10, VIEWY(2) + 6, VIEWX(9) + 10, VIEWY(2) + 6)
+			.DrawLine(Pens.Black, VIEWX(9) - 5, VIEWY(2) + 9, VIEWX(9) + 5, VIEWY(2) + 9)
+			.DrawLine(Pens.Black, VIEWX(9) - X2, VIEWY(6) - Y2, VIEWX(9) + X2, VIEWY(6) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(6), VIEWX(9) - X2, VIEWY(6) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(6), VIEWX(9) + X2, VIEWY(6) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9) - 20, VIEWY(6), VIEWX(9) + 20, VIEWY(6))
+			.DrawLine(Pens.Black, VIEWX(9) - 15, VIEWY(6) + 3, VIEWX(9) + 15, VIEWY(6) + 3)
+			.DrawLine(Pens.Black, VIEWX(9) - 10, VIEWY(6) + 6, VIEWX(9) + 10, VIEWY(6) + 6)
+			.DrawLine(Pens.Black, VIEWX(9) - 5, VIEWY(6) + 9, VIEWX(9) + 5, VIEWY(6) + 9)
+			.DrawLine(Pens.Black, VIEWX(9) - X2, VIEWY(4) - Y2, VIEWX(9) + X2, VIEWY(4) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(4), VIEWX(9) - X2, VIEWY(4) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9), VIEWY(4), VIEWX(9) + X2, VIEWY(4) - Y2)
+			.DrawLine(Pens.Black, VIEWX(9) - 15, VIEWY(4) + 3, VIEWX(9) + 15, VIEWY(4) + 3)
+			.DrawLine(Pens.Black, VIEWX(9) - 10, VIEWY(4) + 6, VIEWX(9) + 10, VIEWY(4) + 6)
+			.DrawLine(Pens.Black, VIEWX(9) - 5, VIEWY(4) + 9, VIEWX(9) + 5, VIEWY(4) + 9)
+			.DrawString("初期水位", FONTAP, Brushes.Black, VIEWX(7) + 16, VIEWY(2) - 16)
+			.DrawString("低下水位", FONTAP, Brushes.Black, VIEWX(9) + 16, VIEWY(6) - 16)
 			O2P.Dispose() : O2B.Dispose()
 		End With
 	End Sub

@@ -306,8 +306,8 @@ Partial Public Class GOPRI
         PL.DrawLine(PEN1, PLANX - 4, PLANY, PLANX + PLANX1, PLANY)
         PL.DrawLine(PEN1, PLANX, PLANY - PLANY1 + 40, PLANX, PLANY + 4)
 
-        PL.DrawString("X", FONTAP, Brushes.Black, CSng(PLANX + PLANX1 - 8), PLANY + 8)
-        PL.DrawString("Y", FONTAP, Brushes.Black, CSng(PLANX - 12), PLANY - PLANY1 + 56)
+        PL.DrawString("X", FONTAP, Brushes.Black, PLANX + PLANX1 - 8, PLANY + 8)
+        PL.DrawString("Y", FONTAP, Brushes.Black, PLANX - 12, PLANY - PLANY1 + 56)
 
         ' D(5) is the point count. With 0 the loop body never runs and only the axes are drawn.
         For I = 0 To D(5) - 1
